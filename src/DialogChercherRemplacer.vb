@@ -36,7 +36,11 @@ Public Class DialogChercherRemplacer
                 Next
         End Select
         ComboBox1.Text = Nothing
-        Call LigueClassement.ClasserWCL("Ligue")
+        If ContexteOrigine = "WCN" Then
+            Call NationalClassement.ClasserWCN()
+        Else
+            Call LigueClassement.ClasserWCL("Ligue")
+        End If
         ' The list is rebuilt after re-ranking so it shows the values as they now stand.
         Call RemplirListe(Colonne, ContexteOrigine)
 

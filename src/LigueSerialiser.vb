@@ -67,4 +67,47 @@ Module LigueSerialiser
 
     End Sub
 
+    ''' <summary>
+    ''' Unpacks ensembleWCL, as chargerWCL read it, into the league arrays.
+    ''' </summary>
+    Public Sub DeballerWCL()
+        ligueInscrits = ensembleWCL(0)            ' remplit les données générales
+        Application.DoEvents()
+        ligueLieuxCourses = ensembleWCL(1)
+        Application.DoEvents()
+        ligueManchesImport = ensembleWCL(2)          ' doit passer par tableau intermediare pour pouvoir etre serialisé
+
+        Dim Longueur1, Longueur2, Longueur3 As Integer
+
+        Longueur1 = ligueManchesImport.GetUpperBound(0)
+        Longueur2 = ligueManchesImport.GetUpperBound(1)
+        Longueur3 = ligueManchesImport.GetUpperBound(2)
+
+        For i As Integer = 0 To Longueur1 - 1
+            For j As Integer = 0 To Longueur2 - 1
+                For k As Integer = 0 To Longueur3 - 1
+                    ligueManches(i, j, k) = ligueManchesImport(i, j, k)      'transfert du tableau multitableau importé vers le tableau multitableau manchesimport dont la taille a été choisie pour acceuillir les plus grands fichiers serialisés
+                Next k
+            Next j
+        Next i
+        ReDim Preserve ligueInscrits(10, 230)
+    End Sub
+
+    ''' <summary>
+    ''' Unpacks EnsembleWCN, as chargerWCN read it, into the national arrays, as DeballerWCL does.
+    ''' </summary>
+    Public Sub DeballerWCN()
+        nationalInscrits = EnsembleWCN(0)
+        nationalLieuxCourses = EnsembleWCN(1)
+        nationalManchesImport = EnsembleWCN(2)
+        For i As Integer = 0 To nationalManchesImport.GetUpperBound(0) - 1
+            For j As Integer = 0 To nationalManchesImport.GetUpperBound(1) - 1
+                For k As Integer = 0 To nationalManchesImport.GetUpperBound(2) - 1
+                    nationalManches(i, j, k) = nationalManchesImport(i, j, k)
+                Next k
+            Next j
+        Next i
+        ReDim Preserve nationalInscrits(10, 230)
+    End Sub
+
 End Module

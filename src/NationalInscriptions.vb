@@ -11,7 +11,7 @@ Public Class NationalInscriptions
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the grid from ligueInscrits; the hidden column 0 holds each entrant's array index,
+    ''' Rebuilds the grid from nationalInscrits; the hidden column 0 holds each entrant's array index,
     ''' which merging relies on.
     ''' </summary>
     Public Sub DtgvLigueInscrits()
@@ -51,9 +51,9 @@ Public Class NationalInscriptions
         Dim x As Integer
         Dim row() As Object
         ' Entrants are added last first, so a grid row index is not the array index.
-        For x = NombreInscritsWCL() - 1 To 0 Step -1
+        For x = NombreInscritsWCN() - 1 To 0 Step -1
 
-            row = New Object() {ligueInscrits(0, x), ligueInscrits(1, x), ligueInscrits(2, x), ligueInscrits(3, x), ligueInscrits(4, x), ligueInscrits(5, x), ligueInscrits(6, x), ligueInscrits(7, x)}
+            row = New Object() {nationalInscrits(0, x), nationalInscrits(1, x), nationalInscrits(2, x), nationalInscrits(3, x), nationalInscrits(4, x), nationalInscrits(5, x), nationalInscrits(6, x), nationalInscrits(7, x)}
             DataGridView1.Rows.Add(row)
         Next x
 
@@ -118,8 +118,8 @@ Public Class NationalInscriptions
             For NbManche = 0 To nbMaxManchesCourse
                 ' Results already held by the target are kept; only empty slots take the source
                 ' value.
-                If ligueManches(Ncoureursup, NbCourse, NbManche) Is Nothing Then
-                    ligueManches(Ncoureursup, NbCourse, NbManche) = ligueManches(NCoureurFleche, NbCourse, NbManche)
+                If nationalManches(Ncoureursup, NbCourse, NbManche) Is Nothing Then
+                    nationalManches(Ncoureursup, NbCourse, NbManche) = nationalManches(NCoureurFleche, NbCourse, NbManche)
                 End If
             Next
         Next
@@ -128,20 +128,20 @@ Public Class NationalInscriptions
             For NbManche = 0 To nbMaxManchesCourse
                 ' Reads slot s + 1 up to 230, so the arrays need at least 231 entrant slots.
                 For s = NCoureurFleche To 229
-                    ligueManches(s, NbCourse, NbManche) = ligueManches(s + 1, NbCourse, NbManche)
+                    nationalManches(s, NbCourse, NbManche) = nationalManches(s + 1, NbCourse, NbManche)
                 Next
             Next
         Next
 
         For s = NCoureurFleche To 229
             For Nmanche = 0 To 9
-                ligueInscrits(Nmanche, s) = ligueInscrits(Nmanche, s + 1)
+                nationalInscrits(Nmanche, s) = nationalInscrits(Nmanche, s + 1)
             Next
         Next
 
         ' Renumbers the index field so it again matches each entrant's new position.
-        For s = 0 To NombreInscritsWCL() - 1
-            ligueInscrits(0, s) = CStr(s)
+        For s = 0 To NombreInscritsWCN() - 1
+            nationalInscrits(0, s) = CStr(s)
         Next s
     End Sub
 
@@ -176,21 +176,21 @@ Public Class NationalInscriptions
         DialogChercherRemplacer.RemplirListe(6, "WCN")
         DialogChercherRemplacer.ShowDialog()
         DtgvLigueInscrits()
-        ClasserWCL("Ligue")
+        ClasserWCN()
     End Sub
 
     Private Sub CatégoriesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CatégoriesToolStripMenuItem.Click
         DialogChercherRemplacer.RemplirListe(4, "WCN")
         DialogChercherRemplacer.ShowDialog()
         DtgvLigueInscrits()
-        ClasserWCL("Ligue")
+        ClasserWCN()
     End Sub
 
     Private Sub ClassesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClassesToolStripMenuItem.Click
         DialogChercherRemplacer.RemplirListe(3, "WCN")
         DialogChercherRemplacer.ShowDialog()
         DtgvLigueInscrits()
-        ClasserWCL("Ligue")
+        ClasserWCN()
     End Sub
 
 End Class

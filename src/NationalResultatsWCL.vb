@@ -202,79 +202,7 @@ Partial Public Class NationalResultatsWCL
         ModifEnCours = True
     End Sub
 
-    Private Sub FichierWindPointageWpfToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        identitecompet.razcompetition()
 
-
-        identitecompet.OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\").ToString ' racine  sous-répertoire
-        Dim resDialogWpf As System.Int32 = identitecompet.OpenFileDialog1.ShowDialog
-        If resDialogWpf = System.Windows.Forms.DialogResult.Cancel Then
-            Exit Sub
-        End If
-        Dim fileName As String
-        fileName = identitecompet.OpenFileDialog1.FileName
-
-        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString = False Then
-            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\".ToString)
-        End If
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString() Then
-            My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString())
-        End If
-        My.Computer.FileSystem.CopyFile(fileName, My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
-        Dim fichlus As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-        Dim k, N As Integer
-        While fichlus.Peek() <> -1
-            Dim line As String
-            line = fichlus.ReadLine()
-            N = N + 1
-        End While
-        fichlus.Close()
-        Dim fichlu As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-        Dim MesDatas(N) As String
-
-        For k = 0 To N - 1                     'boucle pour lire ligne par ligne et enregistrer en mémoire
-            MesDatas(k) = fichlu.ReadLine()
-        Next
-        fichlu.Close()
-        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-
-        For k = 0 To (N - 1) 'detect remplacement nom de fichier
-            If MesDatas(k).Contains("microsoft.com/clr/nsassem/WindowsApplication1/Windpointage") Then
-                MesDatas(k) = "<item xsi:type=""a2:declarations+competition"" xmlns:a2=""http://schemas.microsoft.com/clr/nsassem/WindowsApplication1/WindClasseLigue%2C%20Version%3D1.0.7.5%2C%20Culture%3Dneutral%2C%20PublicKeyToken%3Dce6fdd48e405e572"">"
-                Exit For
-            End If
-        Next
-        Application.DoEvents()
-
-        Dim fichsave As New System.IO.StreamWriter((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-        For k = 0 To (N - 1)
-            fichsave.WriteLine(MesDatas(k))        ' nouveau fichier avec résultats après export DTGV
-        Next
-        fichsave.Close()
-        identitecompet.chargerFichier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-        MesDatas = Nothing
-        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
-    End Sub
-
-    Private Sub QuitterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        Me.Close()
-    End Sub
-
-    Private Sub LiguePrincipal_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        Threading.Thread.Sleep(2000)
-        titreClassementDeLigue = "WindClasseLigue"  ' fixe le titre du programme
-        Me.Text = titreClassementDeLigue
-        RadioButton1.Checked = True
-        Try
-            AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
-            AffecteIconeDossier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString)            ' affecte icone dossier
-            AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
-        Catch
-
-        End Try
-        ChargeFichierCliqué()
-
-    End Sub
     
     Sub OuvrirWCLpourCNP()
 
@@ -305,26 +233,7 @@ Partial Public Class NationalResultatsWCL
 
         chargerWCL(FileName)
 
-        ligueInscrits = ensembleWCL.Item(0)            ' remplit les données générales
-        Application.DoEvents()
-        ligueLieuxCourses = ensembleWCL.Item(1)
-        Application.DoEvents()
-        ligueManchesImport = ensembleWCL.Item(2)          ' doit passer par tableau intermediare pour pouvoir etre serialisé
-
-        Dim Longueur1, Longueur2, Longueur3 As Integer
-
-        Longueur1 = ligueManchesImport.GetUpperBound(0)
-        Longueur2 = ligueManchesImport.GetUpperBound(1)
-        Longueur3 = ligueManchesImport.GetUpperBound(2)
-
-        For i As Integer = 0 To Longueur1 - 1
-            For j As Integer = 0 To Longueur2 - 1
-                For k As Integer = 0 To Longueur3 - 1
-                    ligueManches(i, j, k) = ligueManchesImport(i, j, k)      'transfert du tableau multitableau importé vers le tableau multitableau manchesimport dont la taille a été choisie pour acceuillir les plus grands fichiers serialisés
-                Next k
-            Next j
-        Next i
-        ReDim Preserve ligueInscrits(10, 230)
+        DeballerWCL()
         Application.DoEvents()
         Cursor.Hide()
         ClasserWCL("National")
@@ -333,74 +242,7 @@ Partial Public Class NationalResultatsWCL
         Cursor.Show()
 
     End Sub
-    Private Sub InscritsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        LigueInscriptions.Show()
-    End Sub
 
-    Private Sub CombienDeManchesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        MsgBox(NombreManchesWCL(), MsgBoxStyle.Information, "Classement de Ligue")
-    End Sub
-
-    Private Sub VersFichierXLSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-
-
-        Dim resDial As System.Int32 = DialogChoixTitreclasse.ShowDialog
-        If resDial = Windows.Forms.DialogResult.Cancel Then
-            Exit Sub
-        End If
-        Dim nomNewFichier As String = NomFichierSeul
-        resultats.SaveFileDialog2.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
-        resultats.SaveFileDialog2.FileName = nomNewFichier
-        Dim resultatDialog As System.Int32 = resultats.SaveFileDialog2.ShowDialog       ' proposer save dialogue box sous titre classe et date
-        If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
-            Exit Sub
-        End If
-        If RadioButton1.Checked = True Then
-            ExporterWCLXLS(resultats.SaveFileDialog2.FileName)
-        Else
-            ExporterWCLXLSEquipe(resultats.SaveFileDialog2.FileName)
-        End If
-
-    End Sub
-
-    Private Sub VersHtmlToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-
-        Dim resDial As System.Int32 = DialogChoixTitreclasse.ShowDialog
-        If resDial = Windows.Forms.DialogResult.Cancel Then
-            Exit Sub
-        End If
-        Dim nomNewFichier As String = NomFichierSeul
-        resultats.SaveFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
-        resultats.SaveFileDialog1.FileName = nomNewFichier
-        Dim resultatDialog As System.Int32 = resultats.SaveFileDialog1.ShowDialog       ' proposer save dialogue box sous titre classe et date
-        If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
-            Exit Sub
-        End If
-        If RadioButton1.Checked Then
-            HTMLClassementLigue(resultats.SaveFileDialog1.FileName, DialogChoixTitreclasse.ComboBox1.Text)
-        Else
-            HTMLClassementLigueEquipe(resultats.SaveFileDialog1.FileName, DialogChoixTitreclasse.ComboBox1.Text)
-        End If
-    End Sub
-    Private Sub RechercherRemplacerClubsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        DialogChercherRemplacer.RemplirListe(6, "WCN")
-        DialogChercherRemplacer.ShowDialog()
-
-    End Sub
-    Private Sub ÀProposToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-
-        AboutBox1.ShowDialog()
-
-    End Sub
-    Private Sub VersionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        Try
-            MsgBox("Version : " & My.Application.Deployment.UpdatedVersion.ToString)
-        Catch ex As Exception
-            MsgBox("La Version n'est pas possible à obtenir dans cette configuration." & vbCrLf & vbLf & _
-                   "Redémarrez WindClasseLigue avec l'icone du menu démarrer pour obtenir la version.")
-        End Try
-
-    End Sub
 
     Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
 
@@ -503,7 +345,7 @@ Partial Public Class NationalResultatsWCL
         LigueDialogRegroupement.Close()
 
         Cursor.Hide()
-        ClasserWCL("Ligue")
+        ClasserWCL("National")
         Application.DoEvents()
         Cursor.Current = Cursors.Default
         Cursor.Show()
@@ -535,7 +377,7 @@ Partial Public Class NationalResultatsWCL
             Case vbNo
 
                 Cursor.Hide()
-                ClasserWCL("Ligue")
+                ClasserWCL("National")
                 Application.DoEvents()
                 Cursor.Current = Cursors.Default
                 Cursor.Show()
@@ -576,42 +418,12 @@ Partial Public Class NationalResultatsWCL
 
         End Select
         Cursor.Hide()
-        ClasserWCL("Ligue")
+        ClasserWCL("National")
         Application.DoEvents()
         Cursor.Current = Cursors.Default
         Cursor.Show()
     End Sub
 
-    Private Sub ListeDesInscritsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        LigueInscriptions.Show()
-    End Sub
-
-    Private Sub ParamètresToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-
-        Dialogpersotouches.ShowDialog()
-
-    End Sub
-
-    Private Sub CombienDePToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        MsgBox(NombreCompetitionsWCL() & " compétition(s)", MsgBoxStyle.Information, "Classement de Ligue")
-    End Sub
-
-    Private Sub CombienDeManchesToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs)
-        MsgBox(NombreManchesWCL() & " manche(s)", MsgBoxStyle.Information, "Classement de Ligue")
-    End Sub
-
-    Private Sub CombienDePilotesToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs)
-        MsgBox(NombreInscritsWCL() & " pilotes", MsgBoxStyle.Information, "Classement de Ligue")
-    End Sub
-
-    Private Sub ReClasserToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs)
-
-        Cursor.Hide()
-        ClasserWCL("Ligue")
-        Application.DoEvents()
-        Cursor.Current = Cursors.Default
-        Cursor.Show()
-    End Sub
 
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
@@ -634,43 +446,12 @@ Partial Public Class NationalResultatsWCL
         
 
     End Sub
-    Private Sub RechercherRemplacerCatégoriesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        DialogChercherRemplacer.RemplirListe(4, "WCN")
-        DialogChercherRemplacer.ShowDialog()
 
-    End Sub
-
-    Private Sub ChargeFichierCliqué()
-        If My.Application.CommandLineArgs.ToString <> "" Then
-            Dim path As String = ""
-            For count As Integer = 0 To My.Application.CommandLineArgs.Count - 1
-                path = path & My.Application.CommandLineArgs(count).ToString & " "
-            Next
-            If path <> "" Then
-                ChargerFichier(path)
-                Dim infofichier As FileInfo
-                infofichier = New FileInfo(path)
-                titreClassementDeLigue = infofichier.Name
-                Me.Text = titreClassementDeLigue
-            End If
-        End If
-    End Sub
-
-    Private Sub InstallerIconeDuRépertoireClassementLigueSurLeBureauToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        InstalleIconeRepertoire()
-    End Sub
-
-    Private Sub InstallerIconeDuProgrammeWindClasseLigueSurLeBureauToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        InstalleIconeProgramme()
-    End Sub
 
     Private Sub ParÉquipeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
         LigueClassementClubs.Show()
     End Sub
 
-    Private Sub CombienToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
-        MsgBox(NombreClubsWCL() & " clubs", MsgBoxStyle.Information, "Classement de Ligue")
-    End Sub
 
     Private Sub AjouterAuClassementNationalToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AjouterAuClassementNationalToolStripMenuItem.Click
         Dim i, indiceVoile, indiceInscrits, j As Integer

@@ -23,7 +23,7 @@ Module LigueIcones
         Dim iwshGuid As Guid
         iwshGuid = New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8")
         IwshType = Type.GetTypeFromCLSID(iwshGuid)
-        shell = Activator.CreateInstance(IwshType)
+        shell = CreateObject("WScript.Shell")
         oLink = CType(shell.CreateShortcut(My.Computer.FileSystem.SpecialDirectories.Desktop + "\ Répertoire WindClasseLigue.lnk"), IWshRuntimeLibrary.WshShortcut)
         oLink.TargetPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\windPointage\Classement Ligue\"
         oLink.IconLocation = Application.StartupPath & "\wclicorep.ico"

@@ -1,0 +1,660 @@
+Option Compare Text
+Imports System.IO
+
+''' <summary>
+''' The league window: the ranking (DataGridView1), the competitions (DataGridView2), the menus of
+''' the league and the grid editing that NationalResultatsWCL was made from.
+''' </summary>
+Public Class LiguePrincipal
+
+    Dim EtatDuRegroupement As Boolean = False
+    Dim LigneARegrouper, LigneFleche As Integer
+    Dim ToutesLesManches() As System.Array ' tableau multidimensionel
+    Dim ModifEnCours As Boolean
+
+    Sub dtgvcompets()
+        DataGridView2.Rows.Clear()
+
+
+        With DataGridView2
+
+            .ColumnCount = 3
+            .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+            'column names:
+            .Columns(0).Name = "Ville"
+            .Columns(1).Name = "date"
+            .Columns(2).Name = "Nb manches"
+
+            DataGridView2.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'couleurs alternées pour alléger en couleur
+            DataGridView2.ColumnHeadersDefaultCellStyle.BackColor = Color.Navy
+        End With
+
+        Dim i As Integer
+        Dim ligManches() As Object
+        Dim ligManches1() As Object
+
+
+        For i = 0 To NombreCompetitionsWCL() - 1
+
+            If CInt(ligueLieuxCourses(i, 2)) > 1 Then
+                ligManches = New Object() {ligueLieuxCourses(i, 0), CDate(ligueLieuxCourses(i, 1)).ToString("d/MM/yy"), ligueLieuxCourses(i, 2) & " manches"}
+                DataGridView2.Rows.Add(ligManches)
+            Else
+                ligManches1 = New Object() {ligueLieuxCourses(i, 0), CDate(ligueLieuxCourses(i, 1)).ToString("d/MM/yy"), ligueLieuxCourses(i, 2) & " manche"}
+                DataGridView2.Rows.Add(ligManches1)
+            End If
+        Next i
+
+    End Sub
+    Sub AfficherDTGV(ByVal RefsChars As String(), ByVal TotalPoints() As Integer)
+
+        Dim nbMaxEpreuves As Integer = NombreManchesWCL()
+        Dim nbMaxCompets As Integer = NombreCompetitionsWCL()
+        Dim NbreSkippers As Integer = NombreInscritsWCL()
+
+        ReDim ToutesLesManches(NbreSkippers)
+
+        dtgvcompets()
+
+        ModifEnCours = False    ' lors de l'effacement du datagridview, la fonction datagridview_cellvaluechanged est activée et entrainait un bug
+
+        DataGridView1.Rows.Clear()
+
+        With DataGridView1
+
+            .ColumnCount = 9 + nbMaxEpreuves         '9 colonnes + nombre d'épreuves
+
+            .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+            'column names:
+            .Columns(0).Name = "ref"
+            .Columns(0).Visible = False
+            .Columns(1).Name = "pl"
+            .Columns(1).Width = 30
+            .Columns(2).Name = "voile"
+            .Columns(2).DefaultCellStyle.Font = New Font(DataGridView1.DefaultCellStyle.Font, FontStyle.Bold)
+            .Columns(2).Width = 50
+            .Columns(3).Name = "Prénom"
+            .Columns(3).Width = 80
+            .Columns(4).Name = "Nom"
+            .Columns(4).Width = 120
+            .Columns(5).Name = "Total"
+            .Columns(5).DefaultCellStyle.Font = New Font(DataGridView1.DefaultCellStyle.Font, FontStyle.Bold)
+            .Columns(5).Width = 38
+            .Columns(6 + NombreManchesWCL()).Name = "Penal."
+            .Columns(6 + NombreManchesWCL()).Width = 38
+            .Columns(7 + NombreManchesWCL()).Name = "Club"
+            .Columns(7 + NombreManchesWCL()).Width = 250
+            .Columns(8 + NombreManchesWCL()).Name = "Catégorie"
+            .Columns(8 + NombreManchesWCL()).Width = 80
+            .Columns(8 + NombreManchesWCL()).Visible = True
+
+            DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'couleurs alternées pour alléger en couleur
+            DataGridView1.ColumnHeadersDefaultCellStyle.BackColor = Color.Navy
+
+            .AllowUserToDeleteRows = False
+
+            .Columns(0).SortMode = DataGridViewColumnSortMode.Automatic
+            .Columns(1).SortMode = DataGridViewColumnSortMode.Automatic
+            .Columns(2).SortMode = DataGridViewColumnSortMode.Automatic
+
+        End With
+
+        Dim i, j, y, x As Integer
+        Dim rowdata() As Object
+        Dim NombreManche As Integer
+        Dim TableDeScores() As Integer
+        Dim Meilleurs() As Integer
+
+        'affichage  des libellés manches
+        For i = 6 To nbMaxEpreuves + 5
+            DataGridView1.Columns(i).Name = "M " & (i - 5)
+            DataGridView1.Columns(i).Width = 38
+        Next i
+
+        'preparation des lignes à afficher
+        For j = 0 To NbreSkippers - 1
+            x = CInt(RefsChars(j))
+            If exaequoParfaits(j) = 0 Then
+                y = j + 1                       ' ne pas utiliser totalpoints(j). par, pour l'ex-aequo. c'est la position dans DTGV avant tri avant le relevé des places.
+            Else
+                y = DataGridView1(1, j - 1).Value
+            End If
+            rowdata = New Object() {x, y, ligueInscrits(5, x), ligueInscrits(2, x), ligueInscrits(1, x), TotalPoints(j)}
+            DataGridView1.Rows.Add(rowdata)
+        Next j
+
+        'affichage des manches
+        For j = 0 To NbreSkippers - 1
+            ' affiche de scores
+            Dim indiceColonne As Integer = 0
+            Dim indiceCourse, indiceManche As Integer
+            ReDim TableDeScores(nbMaxEpreuves - 1)
+            For indiceCourse = 0 To nbMaxCompets - 1
+                For indiceManche = 0 To CInt(ligueLieuxCourses(indiceCourse, 2)) - 1
+                    If ligueManches(j, indiceCourse, indiceManche) IsNot vbNullString Then
+                        TableDeScores(indiceColonne) = ligueManches(j, indiceCourse, indiceManche)
+                    Else : TableDeScores(indiceColonne) = NbreSkippers + 1                                                 ' remplace les vides par la fin de classement
+                    End If
+                    indiceColonne = indiceColonne + 1
+                    Application.DoEvents()
+                Next indiceManche
+                Application.DoEvents()
+            Next indiceCourse
+            NombreManche = Array.IndexOf(RefsChars, CStr(j))
+            For i = 0 To nbMaxEpreuves - 1
+                Me.DataGridView1(i + 6, NombreManche).Value = TableDeScores(i)
+            Next i
+            DataGridView1(6 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(7, j)
+            DataGridView1(7 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(6, j)
+            DataGridView1(8 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(4, j)
+            ToutesLesManches(NombreManche) = TableDeScores
+        Next j
+        DataGridView1.Show()
+
+        Dim k As Integer
+
+        ReDim Meilleurs(nbMaxEpreuves - 1)
+        Dim NotesOtees(NbreSkippers, nbMaxEpreuves - 1, 2) As Integer  '  = nouveau tableau qui sera rempli avec 'vraies notes', soit notes - ces meilleurs résultats
+        For j = 0 To NbreSkippers - 1
+            Dim NotesOtees_temp(nbMaxEpreuves - 1) As Integer
+            Meilleurs = ToutesLesManches(j) ' Meilleurs = tableau des N resultats du pilote
+            NotesOtees_temp = Meilleurs.Clone ' NotesOtees_temp = copie du tableau des resultats du pilote
+            For i = 0 To nbMaxEpreuves - 1
+                NotesOtees(j, i, 0) = NotesOtees_temp(i)        ' enregistre les notes dans première de dimensions 
+            Next i
+            Array.Sort(Meilleurs)                          ' trie du petit au grand
+            Array.Reverse(Meilleurs)                          ' trie du grand au petit
+            Dim nombreRésultatsÀOter As Integer
+            If optRegleChar = 0 Then
+                If nbMaxEpreuves < 8 Then           ' variante pour moins de 8 manches : on rejette le 1/4, 2 sinon
+                    nombreRésultatsÀOter = nbMaxEpreuves \ 4
+                Else
+                    nombreRésultatsÀOter = 2
+                End If
+            ElseIf optRegleChar = 1 Then
+                nombreRésultatsÀOter = nbMaxEpreuves \ 4
+            Else
+                nombreRésultatsÀOter = (nbMaxEpreuves + 2) \ 6
+            End If
+            For k = nombreRésultatsÀOter - 1 To 0 Step -1
+                For i = nbMaxEpreuves - 1 To 0 Step -1
+                    If NotesOtees(j, i, 0) = Meilleurs(k) AndAlso NotesOtees(j, i, 1) <> 1 Then
+                        NotesOtees(j, i, 1) = 1
+                        Exit For
+                    End If
+                Next i
+            Next k
+        Next j
+        'tracé entre traits dans dgtv
+        For j = 0 To NbreSkippers - 1
+            For i = 0 To nbMaxEpreuves - 1
+                If NotesOtees(j, i, 1) = 1 Then
+                    DataGridView1(i + 6, j).Style.BackColor = Color.Aqua
+                End If
+            Next i
+        Next j
+        ModifEnCours = True
+    End Sub
+
+    Private Sub FichierWindPointageWpfToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FichierWindPointageWpfToolStripMenuItem.Click
+        identitecompet.razcompetition()
+
+
+        identitecompet.OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\").ToString ' racine  sous-répertoire
+        Dim resDialogWpf As System.Int32 = identitecompet.OpenFileDialog1.ShowDialog
+        If resDialogWpf = System.Windows.Forms.DialogResult.Cancel Then
+            Exit Sub
+        End If
+        Dim fileName As String
+        fileName = identitecompet.OpenFileDialog1.FileName
+
+        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString = False Then
+            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\".ToString)
+        End If
+        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString() Then
+            My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString())
+        End If
+        My.Computer.FileSystem.CopyFile(fileName, My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
+        Dim fichlus As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        Dim k, N As Integer
+        While fichlus.Peek() <> -1
+            Dim line As String
+            line = fichlus.ReadLine()
+            N = N + 1
+        End While
+        fichlus.Close()
+        Dim fichlu As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        Dim MesDatas(N) As String
+
+        For k = 0 To N - 1                     'boucle pour lire ligne par ligne et enregistrer en mémoire
+            MesDatas(k) = fichlu.ReadLine()
+        Next
+        fichlu.Close()
+        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+
+        For k = 0 To (N - 1) 'detect remplacement nom de fichier
+            If MesDatas(k).Contains("microsoft.com/clr/nsassem/WindowsApplication1/Windpointage") Then
+                MesDatas(k) = "<item xsi:type=""a2:declarations+competition"" xmlns:a2=""http://schemas.microsoft.com/clr/nsassem/WindowsApplication1/WindClasseLigue%2C%20Version%3D1.0.7.5%2C%20Culture%3Dneutral%2C%20PublicKeyToken%3Dce6fdd48e405e572"">"
+                Exit For
+            End If
+        Next
+        Application.DoEvents()
+
+        Dim fichsave As New System.IO.StreamWriter((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        For k = 0 To (N - 1)
+            fichsave.WriteLine(MesDatas(k))        ' nouveau fichier avec résultats après export DTGV
+        Next
+        fichsave.Close()
+        identitecompet.chargerFichier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        MesDatas = Nothing
+        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+    End Sub
+
+    Private Sub QuitterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuitterToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub LiguePrincipal_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        Threading.Thread.Sleep(2000)
+        titreClassementDeLigue = "WindClasseLigue"  ' fixe le titre du programme
+        Me.Text = titreClassementDeLigue
+        RadioButton1.Checked = True
+        Try
+            AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
+            AffecteIconeDossier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString)            ' affecte icone dossier
+            AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
+        Catch
+
+        End Try
+        ChargeFichierCliqué()
+
+    End Sub
+
+    Private Sub InscritsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InscritsToolStripMenuItem.Click
+        LigueInscriptions.Show()
+    End Sub
+
+    Private Sub CombienDeManchesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CombienDeManchesToolStripMenuItem.Click
+        MsgBox(NombreManchesWCL(), MsgBoxStyle.Information, "Classement de Ligue")
+    End Sub
+
+    Private Sub VersFichierXLSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VersFichierXLSToolStripMenuItem.Click
+
+
+        Dim resDial As System.Int32 = DialogChoixTitreclasse.ShowDialog
+        If resDial = Windows.Forms.DialogResult.Cancel Then
+            Exit Sub
+        End If
+        Dim nomNewFichier As String = NomFichierSeul
+        resultats.SaveFileDialog2.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
+        resultats.SaveFileDialog2.FileName = nomNewFichier
+        Dim resultatDialog As System.Int32 = resultats.SaveFileDialog2.ShowDialog       ' proposer save dialogue box sous titre classe et date
+        If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
+            Exit Sub
+        End If
+        If RadioButton1.Checked = True Then
+            ExporterWCLXLS(resultats.SaveFileDialog2.FileName)
+        Else
+            ExporterWCLXLSEquipe(resultats.SaveFileDialog2.FileName)
+        End If
+
+    End Sub
+
+    Private Sub VersHtmlToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VersHtmlToolStripMenuItem.Click
+
+        Dim resDial As System.Int32 = DialogChoixTitreclasse.ShowDialog
+        If resDial = Windows.Forms.DialogResult.Cancel Then
+            Exit Sub
+        End If
+        Dim nomNewFichier As String = NomFichierSeul
+        resultats.SaveFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
+        resultats.SaveFileDialog1.FileName = nomNewFichier
+        Dim resultatDialog As System.Int32 = resultats.SaveFileDialog1.ShowDialog       ' proposer save dialogue box sous titre classe et date
+        If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
+            Exit Sub
+        End If
+        If RadioButton1.Checked Then
+            HTMLClassementLigue(resultats.SaveFileDialog1.FileName, DialogChoixTitreclasse.ComboBox1.Text)
+        Else
+            HTMLClassementLigueEquipe(resultats.SaveFileDialog1.FileName, DialogChoixTitreclasse.ComboBox1.Text)
+        End If
+    End Sub
+
+    Private Sub ÀProposToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ÀProposToolStripMenuItem.Click
+
+        AboutBox1.ShowDialog()
+
+    End Sub
+    Private Sub VersionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VersionToolStripMenuItem.Click
+        Try
+            MsgBox("Version : " & My.Application.Deployment.UpdatedVersion.ToString)
+        Catch ex As Exception
+            MsgBox("La Version n'est pas possible à obtenir dans cette configuration." & vbCrLf & vbLf & _
+                   "Redémarrez WindClasseLigue avec l'icone du menu démarrer pour obtenir la version.")
+        End Try
+
+    End Sub
+
+    Private Sub ListeDesInscritsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListeDesInscritsToolStripMenuItem.Click
+        LigueInscriptions.Show()
+    End Sub
+
+    Private Sub ParamètresToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ParamètresToolStripMenuItem.Click
+
+        Dialogpersotouches.ShowDialog()
+
+    End Sub
+
+    Private Sub CombienDePToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CombienDePToolStripMenuItem.Click
+        MsgBox(NombreCompetitionsWCL() & " compétition(s)", MsgBoxStyle.Information, "Classement de Ligue")
+    End Sub
+
+    Private Sub CombienDeManchesToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles CombienDeManchesToolStripMenuItem1.Click
+        MsgBox(NombreManchesWCL() & " manche(s)", MsgBoxStyle.Information, "Classement de Ligue")
+    End Sub
+
+    Private Sub CombienDePilotesToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles CombienDePilotesToolStripMenuItem1.Click
+        MsgBox(NombreInscritsWCL() & " pilotes", MsgBoxStyle.Information, "Classement de Ligue")
+    End Sub
+
+    Private Sub ReClasserToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs) Handles ReClasserToolStripMenuItem.Click
+
+        Cursor.Hide()
+        ClasserWCL("Ligue")
+        Application.DoEvents()
+        Cursor.Current = Cursors.Default
+        Cursor.Show()
+    End Sub
+
+    Private Sub ChargeFichierCliqué()
+        If My.Application.CommandLineArgs.ToString <> "" Then
+            Dim path As String = ""
+            For count As Integer = 0 To My.Application.CommandLineArgs.Count - 1
+                path = path & My.Application.CommandLineArgs(count).ToString & " "
+            Next
+            If path <> "" Then
+                ChargerFichier(path)
+                Dim infofichier As FileInfo
+                infofichier = New FileInfo(path)
+                titreClassementDeLigue = infofichier.Name
+                Me.Text = titreClassementDeLigue
+            End If
+        End If
+    End Sub
+
+    Private Sub InstallerIconeDuRépertoireClassementLigueSurLeBureauToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InstallerIconeDuRépertoireClassementLigueSurLeBureauToolStripMenuItem.Click
+        InstalleIconeRepertoire()
+    End Sub
+
+    Private Sub InstallerIconeDuProgrammeWindClasseLigueSurLeBureauToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InstallerIconeDuProgrammeWindClasseLigueSurLeBureauToolStripMenuItem.Click
+        InstalleIconeProgramme()
+    End Sub
+
+    Private Sub CombienToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CombienToolStripMenuItem.Click
+        MsgBox(NombreClubsWCL() & " clubs", MsgBoxStyle.Information, "Classement de Ligue")
+    End Sub
+
+    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+
+
+        If RadioButton2.Checked Then Exit Sub 'ne pas autoriser le traitement individuel si classement par équipe
+
+
+        If e.Button = Windows.Forms.MouseButtons.Right Then                 'traite le premier en clique droit : fleche
+            If e.RowIndex = -1 Then Exit Sub
+            If e.ColumnIndex = -1 Then
+
+                DataGridView1(1, e.RowIndex).Selected = True                'mets en gris la ligne avec la fleche
+                DataGridView1.Rows(e.RowIndex).Selected = True              'mets en gris la ligne avec la fleche
+
+                Dim Rep As Integer = MessageBox.Show("Voulez-vous regrouper cette ligne avec une autre ?", "Classement de Ligue", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                If Rep = vbNo Then
+                    EtatDuRegroupement = False
+                    Exit Sub
+                Else
+
+                    Timer1.Interval = 1000
+                    Timer1.Start()
+                    LigueDialogRegroupement.Show()
+
+                    DesactiverTout()                                            'blocage du menustrip affichage
+                    If LigueDialogRegroupement.DialogResult = Windows.Forms.DialogResult.Cancel Then
+                        EtatDuRegroupement = False
+                        ReactiverTout()
+                        DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'change dans  le mode "regroupement
+                        Exit Sub
+                    Else
+                        EtatDuRegroupement = True
+                        LigneFleche = e.RowIndex
+                        DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.PaleGreen
+                    End If
+
+
+                End If
+            End If
+
+        Else                                                                '2ème clique gauche ligne cible
+            If e.RowIndex = -1 Then Exit Sub
+
+            If EtatDuRegroupement Then
+
+                'regrouper la ligne fleche (sélectionne par le fait precedent) avec la ligne cible par appel à une fonction
+
+                Dim LigCible As Integer = e.RowIndex
+                Dim Result1 As Integer = MessageBox.Show("les manches du pilote " + CStr(DataGridView1(3, LigneFleche).Value) + " " + CStr(DataGridView1(4, LigneFleche).Value) + vbLf + " vont être regroupées avec celles du pilote " + CStr(DataGridView1(3, LigCible).Value) + " " + CStr(DataGridView1(4, LigCible).Value), "Classement de Ligue", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
+                If Result1 = vbCancel Then
+                    EtatDuRegroupement = False
+                    ReactiverTout()
+                    DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'alternance couleurs après regroupement
+                    Exit Sub
+                Else
+                    Regrouper2Lignes(LigneFleche, LigCible)
+                    ReactiverTout()
+                    EtatDuRegroupement = False
+                    DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'alternance couleurs après regroupement
+                End If
+
+            End If
+            LigueDialogRegroupement.Close()
+            Exit Sub
+        End If
+        LigueDialogRegroupement.Close()
+    End Sub
+    Private Sub Regrouper2Lignes(ByVal Fleche As Integer, ByVal Cible As Integer)
+
+        Dim i, j, Cible2, Fleche2 As Integer
+        Cible2 = DataGridView1(0, Cible).Value
+        Fleche2 = DataGridView1(0, Fleche).Value
+
+        For i = 0 To nbMaxCourses
+            For j = 0 To nbMaxManchesCourse
+                If ligueManches(Cible2, i, j) Is Nothing Then ligueManches(Cible2, i, j) = ligueManches(Fleche2, i, j)
+                ' on remplit les manches vides de la cible par celles de la fleche
+            Next j
+        Next i
+
+        For i = 0 To nbMaxCourses
+            For j = 0 To nbMaxManchesCourse
+                For k As Integer = Fleche2 To 229
+                    ligueManches(k, i, j) = ligueManches(k + 1, i, j) 'on decale tous les pilotes à gauche à partir de la fleche.
+                Next k
+            Next j
+        Next i
+        For k As Integer = Fleche2 To 229           ' suite de code precedente pour tableau inscrits, mais pour une ligne
+            For n As Integer = 0 To 9
+                ligueInscrits(n, k) = ligueInscrits(n, k + 1)
+            Next n
+        Next k
+
+        For i = 0 To NombreInscritsWCL() - 1
+            ligueInscrits(0, i) = i
+        Next i
+
+        '------------------regrouper 2 lignes------------------
+
+        LigueDialogRegroupement.Close()
+
+        Cursor.Hide()
+        ClasserWCL("Ligue")
+        Application.DoEvents()
+        Cursor.Current = Cursors.Default
+        Cursor.Show()
+    End Sub
+    Private Sub DesactiverTout()
+        MenuStrip1.Enabled = False
+        MenuStrip1.ForeColor = Color.Gray
+    End Sub
+    Private Sub ReactiverTout()
+        MenuStrip1.Enabled = True
+        MenuStrip1.ForeColor = Color.Black
+    End Sub
+
+    Private Sub DataGridView1_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        If ModifEnCours = False Then Exit Sub
+        If RadioButton2.Checked Then Exit Sub 'ne pas autoriser le traitement individuel si classement par équipe
+
+
+        Dim ligneSource As Integer = DataGridView1.CurrentCellAddress.Y
+        Dim colonneSource As Integer = DataGridView1.CurrentCellAddress.X
+        Dim CibleRef As Integer
+        CibleRef = DataGridView1(0, ligneSource).Value
+
+        beepbeep()
+        Dim resmsgBox As System.Int32 = MsgBox(" Nouvelle valeur:  " + CStr(DataGridView1.CurrentCell.Value) + vbCr + vbCr + " confirmez-vous la modification ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "modification ")
+        Dim j, k, i As Integer
+
+        Select Case resmsgBox
+            Case vbNo
+
+                Cursor.Hide()
+                ClasserWCL("Ligue")
+                Application.DoEvents()
+                Cursor.Current = Cursors.Default
+                Cursor.Show()
+                Exit Sub
+            Case vbYes
+                Select Case colonneSource
+                    Case 2 To 4, 7 + NombreManchesWCL, 8 + NombreManchesWCL '     permet la modif colonnes prenom nom voile categori club 
+                        ligueInscrits(2, CibleRef) = UCase(Strings.Left(DataGridView1(3, ligneSource).Value, 1)) & LCase(Mid(DataGridView1(3, ligneSource).Value, 2)).Trim(" ")
+                        ligueInscrits(1, CibleRef) = UCase(DataGridView1(4, ligneSource).Value).Trim(" ")
+                        ligueInscrits(5, CibleRef) = UCase(DataGridView1(2, ligneSource).Value).Trim(" ")
+                        ligueInscrits(6, CibleRef) = CStr(DataGridView1(7 + NombreManchesWCL(), ligneSource).Value).Trim(" ")
+                        ligueInscrits(4, CibleRef) = CStr(DataGridView1(8 + NombreManchesWCL(), ligneSource).Value).Trim(" ")
+                    Case 6 + NombreManchesWCL  ' modifie le nombre de pen de juges
+                        If IsNumeric(DataGridView1(6 + NombreManchesWCL, ligneSource).Value) = True Or DataGridView1(6 + NombreManchesWCL, ligneSource).Value Is Nothing Then ' ne peut pas mettre de caractères
+                            If CInt(DataGridView1(6 + NombreManchesWCL, ligneSource).Value) > -1 Then                                       ' sauf ligne vide ou on met pendleur
+                                If DataGridView1(6 + NombreManchesWCL, ligneSource) IsNot Nothing Then ligueInscrits(7, CibleRef) = DataGridView1(6 + NombreManchesWCL, ligneSource).Value
+                            End If
+                        Else
+                            MsgBox(" Chiffres uniquement", MsgBoxStyle.Exclamation, "Classement de Ligue")
+                        End If
+                    Case 1, 5 ' n'accepte pas de modif en plac et total
+                        MsgBox(" Donnée non modifiable", MsgBoxStyle.Exclamation, "Classement de Ligue")
+                    Case Else        'modifie les scores
+                        If IsNumeric(DataGridView1(colonneSource, ligneSource).Value) = True AndAlso CInt(DataGridView1(colonneSource, ligneSource).Value) >= 0 Then         'et seulement si c'est un chiffre
+                            k = 6
+                            For i = 0 To ligueLieuxCourses.GetUpperBound(0) - 1
+                                For j = 0 To CInt(ligueLieuxCourses(i, 2)) - 1
+                                    ligueManches(CibleRef, i, j) = DataGridView1(k, ligneSource).Value
+                                    k = k + 1                                                      ' ajoute la nouvelle valeur à sonemplacement dans l'ensemble de données
+                                Next j
+                            Next i
+                        Else
+                            MsgBox(" Chiffres uniquement", MsgBoxStyle.Exclamation, "Classement de Ligue")
+                        End If
+
+
+                End Select
+
+        End Select
+        Cursor.Hide()
+        ClasserWCL("Ligue")
+        Application.DoEvents()
+        Cursor.Current = Cursors.Default
+        Cursor.Show()
+    End Sub
+
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+
+        If LigueDialogRegroupement.Label1.Visible = True Then
+            LigueDialogRegroupement.Label1.Visible = False
+        Else
+            LigueDialogRegroupement.Label1.Visible = True
+        End If
+
+    End Sub
+
+    Private Sub DataGridView2_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
+        
+        Dim ligneSource As Integer = DataGridView2.CurrentCellAddress.Y
+        Dim colonneSource As Integer = 0
+        beepbeep()
+        Dim resmsgBox As System.Int32 = MsgBox(" Nouvelle valeur:  " + CStr(DataGridView2.CurrentCell.Value) + vbCr + vbCr + " confirmez-vous la modification ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "modification ")
+        If resmsgBox = vbNo Then Exit Sub
+        ligueLieuxCourses(ligneSource, 0) = DataGridView2.CurrentCell.Value    'modifie avec la nouvelle valeur
+        
+
+    End Sub
+
+    Private Sub ChargerFichier(ByVal FileName As String)
+        ReDim listeClassementLigue(150, 20)
+        ReDim ligueInscrits(10, 230)
+        ReDim ligueManches(230, nbMaxCourses, nbMaxManchesCourse)
+        ReDim ligueLieuxCourses(nbMaxCourses, 3)
+        chargerWCL(FileName)
+        DeballerWCL()
+        Cursor.Hide()
+        ClasserWCL("Ligue")
+        Application.DoEvents()
+        Cursor.Current = Cursors.Default
+        Cursor.Show()
+    End Sub
+
+    Private Sub OuvrirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OuvrirToolStripMenuItem.Click
+        OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString
+        OpenFileDialog1.FileName = Nothing
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            Exit Sub
+        End If
+        ChargerFichier(OpenFileDialog1.FileName)
+        titreClassementDeLigue = OpenFileDialog1.SafeFileName
+        Me.Text = titreClassementDeLigue
+    End Sub
+
+    Private Sub EnregistrerSousToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnregistrerSousToolStripMenuItem.Click
+        SaveFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString
+        If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            Exit Sub
+        End If
+        ' Filled the way DeballerWCL reads it.
+        ensembleWCL(0) = ligueInscrits
+        ensembleWCL(1) = ligueLieuxCourses
+        ensembleWCL(2) = ligueManches
+        SauverWCL(SaveFileDialog1.FileName)
+    End Sub
+
+    Private Sub ImporterUneSélectionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ImporterUneSélectionToolStripMenuItem.Click
+        LigueDialogImport.ShowDialog()
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked Then
+            Cursor.Hide()
+            ClasserWCL("Ligue")
+            Application.DoEvents()
+            Cursor.Current = Cursors.Default
+            Cursor.Show()
+        End If
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If RadioButton2.Checked Then
+            LigueClassementClubs.ClassementdesClubs()
+        End If
+    End Sub
+
+End Class
