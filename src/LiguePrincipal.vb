@@ -56,9 +56,9 @@ Public Class LiguePrincipal
 
         ReDim ToutesLesManches(NbreSkippers)
 
-        dtgvcompets()
-
         ModifEnCours = False    ' lors de l'effacement du datagridview, la fonction datagridview_cellvaluechanged est activée et entrainait un bug
+
+        dtgvcompets()
 
         DataGridView1.Rows.Clear()
 
@@ -376,6 +376,7 @@ Public Class LiguePrincipal
             For count As Integer = 0 To My.Application.CommandLineArgs.Count - 1
                 path = path & My.Application.CommandLineArgs(count).ToString & " "
             Next
+            path = path.TrimEnd(" "c)
             If path <> "" Then
                 ChargerFichier(path)
                 Dim infofichier As FileInfo
@@ -589,7 +590,7 @@ Public Class LiguePrincipal
     End Sub
 
     Private Sub DataGridView2_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
-        
+        If ModifEnCours = False Then Exit Sub
         Dim ligneSource As Integer = DataGridView2.CurrentCellAddress.Y
         Dim colonneSource As Integer = 0
         beepbeep()

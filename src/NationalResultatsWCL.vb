@@ -58,9 +58,9 @@ Partial Public Class NationalResultatsWCL
 
         ReDim ToutesLesManches(NbreSkippers)
 
-        dtgvcompets()
-
         ModifEnCours = False    ' lors de l'effacement du datagridview, la fonction datagridview_cellvaluechanged est activée et entrainait un bug
+
+        dtgvcompets()
 
         DataGridView1.Rows.Clear()
 
@@ -436,7 +436,7 @@ Partial Public Class NationalResultatsWCL
     End Sub
 
     Private Sub DataGridView2_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
-        
+        If ModifEnCours = False Then Exit Sub
         Dim ligneSource As Integer = DataGridView2.CurrentCellAddress.Y
         Dim colonneSource As Integer = 0
         beepbeep()

@@ -42,7 +42,7 @@ Public Class Principal_choix
 
             Next
             If Ligne <> "" Then
-                Dim exten As New IO.FileInfo(Ligne)
+                Dim exten As New IO.FileInfo(Ligne.TrimEnd(" "c))
                 Dim typefichier As String
                 typefichier = exten.Extension
 

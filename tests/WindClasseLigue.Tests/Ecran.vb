@@ -1,0 +1,120 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's code on one thread with a message loop, as the program does, and answers its
+''' modal dialogs so that no message box stops a test.
+''' </summary>
+Public Module Ecran
+    Private hote As Form
+    ''' <summary>Text of each modal dialog answered, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers to the next dialogs; when empty, Yes, OK or the dialog's OK_Button.</summary>
+    Public ReadOnly Reponses As New Queue(Of DialogResult)
+    ''' <summary>Path typed into the next file dialog.</summary>
+    Public ReadOnly Fichiers As New Queue(Of String)
+    ''' <summary>What to do with the next dialogs of the program, in place of the default answer.</summary>
+    Public ReadOnly Actions As New Queue(Of Action(Of Form))
+
+    ''' <summary>Empties the league, the national ranking and the loaded competition, closes the windows.</summary>
+    Public Sub Remise()
+        Executer(Sub()
+                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                         If f IsNot hote Then f.Close()
+                     Next
+                     ReDim ligueInscrits(10, NM_INSCRITS)
+                     ReDim ligueManches(NM_INSCRITS, nbMaxCourses, nbMaxManchesCourse)
+                     ReDim ligueLieuxCourses(nbMaxCourses, 3)
+                     ReDim nationalInscrits(10, NM_INSCRITS)
+                     ReDim nationalManches(NM_INSCRITS, nbMaxCourses, nbMaxManchesCourse)
+                     ReDim nationalLieuxCourses(nbMaxCourses, 3)
+                     optRegleChar = 0
+                     MyProject.Forms.identitecompet.razcompetition()
+                     WindowsApplication1.Settings.Default.LanceAutoApp = False
+                     WindowsApplication1.Settings.Default.AfficheRepDest = False
+                 End Sub)
+        LigneDeCommande()
+        Messages.Clear()
+    End Sub
+
+    ''' <summary>The arguments that My.Application.CommandLineArgs gives the program.</summary>
+    Public Sub LigneDeCommande(ParamArray arguments() As String)
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .SetValue(MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(arguments))
+    End Sub
+
+    ''' <summary>The text of each cell of a grid row.</summary>
+    Public Function Ligne(grille As DataGridView, rang As Integer) As String()
+        Return grille.Rows(rang).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray()
+    End Function
+
+    Public Sub Executer(action As Action)
+        If hote Is Nothing Then
+            Dim pret As New ManualResetEvent(False)
+            Dim fil As New Thread(Sub()
+                                      hote = New Form()
+                                      Dim poignee As IntPtr = hote.Handle
+                                      Dim minuteur As New System.Windows.Forms.Timer With {.Interval = 100}
+                                      AddHandler minuteur.Tick, AddressOf Repondre
+                                      minuteur.Start()
+                                      pret.Set()
+                                      Application.Run()
+                                  End Sub)
+            fil.SetApartmentState(ApartmentState.STA)
+            fil.IsBackground = True
+            fil.Start()
+            pret.WaitOne()
+        End If
+        Dim erreur As Exception = Nothing
+        hote.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              action()
+                                          Catch ex As Exception
+                                              erreur = ex
+                                          End Try
+                                      End Sub))
+        If erreur IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erreur).Throw()
+    End Sub
+
+    Private Iterator Function Controles(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each enfant As Control In Controles(c)
+                Yield enfant
+            Next
+        Next
+    End Function
+
+    Private ReadOnly vus As New Dictionary(Of Form, Integer)
+
+    Private Sub Repondre(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim boutons As List(Of Button) = Controles(f).OfType(Of Button).ToList()
+            Dim fichier As ComboBox = Controles(f).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).Skip(1).FirstOrDefault()
+            ' A file dialog is answered once it has settled, with the next path of Fichiers.
+            If Actions.Count > 0 AndAlso fichier Is Nothing Then
+                Actions.Dequeue()(f)
+                Continue For
+            End If
+            If fichier IsNot Nothing Then
+                Dim compte As Integer
+                vus.TryGetValue(f, compte)
+                vus(f) = compte + 1
+                If compte < 5 Then Continue For
+                fichier.Text = Fichiers.Dequeue()
+            End If
+            Dim champ As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Messages.Add(If(champ Is Nothing, f.Text, CStr(champ.GetValue(f))))
+            Dim voulus As String() = {"OK_Button", "Yes", "OK", "Save", "Open"}
+            If Reponses.Count > 0 Then voulus = {Reponses.Dequeue().ToString()}
+            Dim bouton As Button = boutons.FirstOrDefault(Function(b) voulus.Contains(b.Name) OrElse voulus.Contains(b.Text.Replace("&", "")) OrElse voulus.Contains(b.DialogResult.ToString()))
+            If bouton IsNot Nothing Then
+                bouton.PerformClick()
+            Else
+                f.Close()
+            End If
+        Next
+    End Sub
+
+End Module

@@ -1,0 +1,95 @@
+''' <summary>
+''' A race-timing file (.wpf) added to the league: its ranking in resultats, then "ajouter cette
+''' sélection au classement de ligue".
+''' </summary>
+Public Class ImportCourseTests
+
+    ''' <summary>
+    ''' What chargertout reads from a .wpf: four pilots, group 0 (Mini 4, Classe 5) with three
+    ''' races, group 1 (Standart) with none. Each passage is a lap of the pilot whose row it names.
+    ''' </summary>
+    Private Shared Sub RemplirEnsemble()
+        Dim gens(10, 230) As String
+        Dim pilotes = {"", "MARTIN|Paul|Mini 4|Junior|F101|Brest", "DURAND|Luc|Mini 4|Senior|F102|Quimper",
+                       "LEROY|Anne|Classe 5|Senior|F103|Brest", "PETIT|Marc|Classe 5|Senior|F104|Vannes"}
+        For r As Integer = 1 To 4
+            Dim champs = pilotes(r).Split("|"c)
+            For c As Integer = 1 To 6
+                gens(c, r) = champs(c - 1)
+            Next
+        Next
+        ' Race 1: 1 2 3 4. Race 2: pilot 4 missing. Race 3: pilot 3 lapped.
+        Dim manches = {"1 2 3 4 1 2 3 4", "2 1 3 2 1 3", "3 1 2 4 1 2 4"}
+        Dim passages(8, 3, 1) As String
+        For m As Integer = 0 To 2
+            Dim refs = manches(m).Split(" "c)
+            For k As Integer = 0 To refs.Length - 1
+                passages(k, m, 0) = refs(k)
+            Next
+        Next
+        Dim groupes(10, 10) As String
+        groupes(0, 0) = "Mini 4"
+        groupes(0, 1) = "Classe 5"
+        groupes(1, 0) = "Standart"
+        Dim compet As New competition With {.ville = "Brest", .date1 = #6/14/2026#, .date2 = #6/14/2026#}
+        serialisation.ensemble = New Object() {gens, passages, groupes, compet}
+    End Sub
+
+    Private Shared Sub Charger(groupe As Integer)
+        RemplirEnsemble()
+        diviser()
+        detassermanches()
+        Ecran.Actions.Enqueue(Sub(f) CType(f, Dialogchoixclasse).ListBox1.SelectedIndex = groupe)
+        Assert.Equal(DialogResult.OK, MyProject.Forms.Dialogchoixclasse.ShowDialog())
+        MyProject.Forms.resultats.Show()
+    End Sub
+
+    <Fact>
+    Sub UneCourseEstClasseePuisAjouteeALaLigue()
+        Ecran.Remise()
+        Ecran.Executer(
+            Sub()
+                Charger(0)
+                Dim grille = MyProject.Forms.resultats.DataGridView1
+                ' place, sail, first name, name, races 1 to 3, total
+                Dim attendu = {"1 F101 1 2 1 4", "2 F102 2 1 2 5", "3 F103 3 3 4 10", "4 F104 4 5 3 12"}
+                For r As Integer = 0 To 3
+                    Dim l = Ecran.Ligne(grille, r)
+                    Assert.Equal(attendu(r), String.Join(" ", {l(0), l(1), l(4), l(5), l(6), l(24)}))
+                Next
+                ' Only Classe 5: pilot 4 now wins race 3 and scores 3 (two pilots + 1) in race 2.
+                Dim classes = MyProject.Forms.resultats.ListBox2
+                classes.ClearSelected()
+                classes.SelectedItem = "Classe 5"
+                Assert.Equal(2, grille.RowCount)
+                Assert.Equal("1 F103 1 1 2 4", String.Join(" ", Ecran.Ligne(grille, 0).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
+                Assert.Equal("2 F104 2 3 1 6", String.Join(" ", Ecran.Ligne(grille, 1).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
+                ' Only the Junior category: pilot 1 alone.
+                Dim categories = MyProject.Forms.resultats.ListBox1
+                classes.ClearSelected()
+                classes.SelectedIndex = 0
+                categories.ClearSelected()
+                categories.SelectedItem = "Junior"
+                Assert.Equal(1, grille.RowCount)
+                Assert.Equal("F101", Ecran.Ligne(grille, 0)(1))
+
+                categories.ClearSelected()
+                categories.SelectedIndex = 0
+                MyProject.Forms.resultats.AjouterCetteCourseAuClassementDeLigueToolStripMenuItem.PerformClick()
+                Assert.Equal("Brest", ligueLieuxCourses(0, 0))
+                Assert.Equal("3", ligueLieuxCourses(0, 2))
+                Dim ligue = MyProject.Forms.LiguePrincipal.DataGridView1
+                Assert.Equal({"1", "F101", "Paul", "MARTIN", "4", "1", "2", "1"}, Ecran.Ligne(ligue, 0).Skip(1).Take(8).ToArray())
+                Assert.Equal({"4", "F104", "Marc", "PETIT", "12", "4", "5", "3"}, Ecran.Ligne(ligue, 3).Skip(1).Take(8).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub UnGroupeSansMancheNeSeClassePas()
+        Ecran.Remise()
+        Ecran.Executer(Sub() Charger(1))
+        Assert.Contains("aucune manche courue sur ce fichier !", Ecran.Messages)
+        Ecran.Executer(Sub() Assert.False(MyProject.Forms.resultats.Visible))
+    End Sub
+
+End Class
