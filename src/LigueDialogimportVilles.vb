@@ -1,6 +1,8 @@
 Imports System.Text.RegularExpressions
 
 Public Class LigueDialogimportVilles
+    ' Mono raises RowsAdded and CellValueChanged for the rows that RemplirDatagridVilles adds.
+    Dim Remplissage As Boolean
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim icpt As Integer
@@ -73,11 +75,13 @@ Public Class LigueDialogimportVilles
             .ColumnHeadersDefaultCellStyle.BackColor = System.Drawing.Color.Navy
         End With
 
+        Remplissage = True
         For cpt = 0 To NombreCompetitionsWCL() - 1
             ' Dates are kept as text and shown as d/MM/yy.
             newline = New Object() {ligueLieuxCourses(cpt, 0), CDate(ligueLieuxCourses(cpt, 1)).ToString("d/MM/yy"), ligueLieuxCourses(cpt, 2)}
             DataGridView1.Rows.Add(newline)
         Next
+        Remplissage = False
 
     End Sub
 
@@ -96,6 +100,7 @@ Public Class LigueDialogimportVilles
     End Sub
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        If Remplissage Then Exit Sub
         Dim lig As Integer
         Dim col As Integer
         lig = e.RowIndex
@@ -162,6 +167,7 @@ Public Class LigueDialogimportVilles
     ''' row i.
     ''' </summary>
     Private Sub DataGridView1_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
+        If Remplissage Then Exit Sub
         Dim i As Integer
         Dim j As Integer
         For i = 0 To DataGridView1.RowCount - 2

@@ -5,6 +5,8 @@ Imports System.Text.RegularExpressions
 ''' into nationalLieuxCourses.
 ''' </summary>
 Public Class NationalDialogimportVilles
+    ' Mono raises RowsAdded and CellValueChanged for the rows that RemplirDatagridVilles adds.
+    Dim Remplissage As Boolean
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
@@ -109,6 +111,7 @@ Public Class NationalDialogimportVilles
 
         ' Adds one row per competition counted by NombreCompetitionsWCN, reading the values from
         ' nationalLieuxCourses.
+        Remplissage = True
         For x = 0 To NombreCompetitionsWCN() - 1
 
             num(0) = nationalLieuxCourses(x, 0)
@@ -117,6 +120,7 @@ Public Class NationalDialogimportVilles
 
             DataGridView1.Rows.Add(num)
         Next
+        Remplissage = False
 
     End Sub
 
@@ -131,6 +135,7 @@ Public Class NationalDialogimportVilles
     End Sub
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        If Remplissage Then Exit Sub
 
         Dim iLigne, iColonne As Integer
 
@@ -206,6 +211,7 @@ Public Class NationalDialogimportVilles
     End Sub
 
     Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
+        If Remplissage Then Exit Sub
         ' Fires for each added row, including during RemplirDatagridVilles, keeping
         ' nationalLieuxCourses in step with the grid.
         For Ligne As Integer = 0 To (DataGridView1.RowCount - 2)
