@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports System.Threading
 
+' The program keeps its state in modules: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's code on one thread with a message loop, as the program does, and answers its
 ''' modal dialogs so that no message box stops a test.
@@ -32,15 +35,15 @@ Public Module Ecran
                      MyProject.Forms.identitecompet.razcompetition()
                      WindowsApplication1.Settings.Default.LanceAutoApp = False
                      WindowsApplication1.Settings.Default.AfficheRepDest = False
+                     LigneDeCommande()
                  End Sub)
-        LigneDeCommande()
         Messages.Clear()
     End Sub
 
-    ''' <summary>The arguments that My.Application.CommandLineArgs gives the program.</summary>
+    ''' <summary>The arguments that My.Application.CommandLineArgs gives the program (one per thread: call it in Executer).</summary>
     Public Sub LigneDeCommande(ParamArray arguments() As String)
         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
-            .SetValue(MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(arguments))
+            .SetValue(WindowsApplication1.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(arguments))
     End Sub
 
     ''' <summary>The text of each cell of a grid row.</summary>
@@ -87,33 +90,36 @@ Public Module Ecran
 
     Private ReadOnly vus As New Dictionary(Of Form, Integer)
 
+    ''' <summary>
+    ''' Each tick answers the modal dialogs shown. The answer is posted, so that a dialog that the
+    ''' answer opens is answered in turn.
+    ''' </summary>
     Private Sub Repondre(sender As Object, e As EventArgs)
+        For Each ferme As Form In vus.Keys.Where(Function(f) Not f.Visible).ToList()
+            vus.Remove(ferme)
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
-            Dim boutons As List(Of Button) = Controles(f).OfType(Of Button).ToList()
-            Dim fichier As ComboBox = Controles(f).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).Skip(1).FirstOrDefault()
+            Dim compte As Integer
+            vus.TryGetValue(f, compte)
+            vus(f) = compte + 1
             ' A file dialog is answered once it has settled, with the next path of Fichiers.
+            Dim fichier As ComboBox = Controles(f).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).Skip(1).FirstOrDefault()
+            If compte <> If(fichier Is Nothing, 0, 5) Then Continue For
+            Dim reponse As Action
             If Actions.Count > 0 AndAlso fichier Is Nothing Then
-                Actions.Dequeue()(f)
-                Continue For
-            End If
-            If fichier IsNot Nothing Then
-                Dim compte As Integer
-                vus.TryGetValue(f, compte)
-                vus(f) = compte + 1
-                If compte < 5 Then Continue For
-                fichier.Text = Fichiers.Dequeue()
-            End If
-            Dim champ As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Messages.Add(If(champ Is Nothing, f.Text, CStr(champ.GetValue(f))))
-            Dim voulus As String() = {"OK_Button", "Yes", "OK", "Save", "Open"}
-            If Reponses.Count > 0 Then voulus = {Reponses.Dequeue().ToString()}
-            Dim bouton As Button = boutons.FirstOrDefault(Function(b) voulus.Contains(b.Name) OrElse voulus.Contains(b.Text.Replace("&", "")) OrElse voulus.Contains(b.DialogResult.ToString()))
-            If bouton IsNot Nothing Then
-                bouton.PerformClick()
+                Dim faire = Actions.Dequeue()
+                reponse = Sub() faire(f)
             Else
-                f.Close()
+                If fichier IsNot Nothing Then fichier.Text = Fichiers.Dequeue()
+                Dim champ As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Messages.Add(If(champ Is Nothing, f.Text, CStr(champ.GetValue(f))))
+                Dim voulus As String() = {"OK_Button", "Yes", "OK", "Save", "Open"}
+                If Reponses.Count > 0 Then voulus = {Reponses.Dequeue().ToString()}
+                Dim bouton As Button = Controles(f).OfType(Of Button).FirstOrDefault(Function(b) voulus.Contains(b.Name) OrElse voulus.Contains(b.Text.Replace("&", "")) OrElse voulus.Contains(b.DialogResult.ToString()))
+                If bouton IsNot Nothing Then reponse = Sub() bouton.PerformClick() Else reponse = Sub() f.Close()
             End If
+            hote.BeginInvoke(reponse)
         Next
     End Sub
 

@@ -1,0 +1,213 @@
+Imports System.Reflection
+Imports NPOI.HSSF.UserModel
+
+''' <summary>
+''' The league window: a ranking pasted from a spreadsheet, the club ranking, the .wcl files, the
+''' grid editing, the exports and the counts.
+''' </summary>
+Public Class LigueTests
+
+    ' Place, Voile, Prénom, Nom, Total, eight races, Pénal, Catégorie, Club (an XLS export's order).
+    Private Const Selection As String =
+        "1" & vbTab & "F1" & vbTab & "Jean" & vbTab & "ALPHA" & vbTab & "" & vbTab & "1	1	2	1	3	1	2	1" & vbTab & "" & vbTab & "Senior" & vbTab & "Brest" & vbCrLf &
+        "2" & vbTab & "F2" & vbTab & "Paul" & vbTab & "BRAVO" & vbTab & "" & vbTab & "2	3	1	2	1	2	1	3" & vbTab & "" & vbTab & "Senior" & vbTab & "Brest" & vbCrLf &
+        "3" & vbTab & "F3" & vbTab & "Marc" & vbTab & "CHARLIE" & vbTab & "" & vbTab & "3	2	3	4	2	3	3	2" & vbTab & "" & vbTab & "Junior" & vbTab & "Quimper" & vbCrLf &
+        "4" & vbTab & "F4" & vbTab & "Luc" & vbTab & "DELTA" & vbTab & "" & vbTab & "4	4	4	3	5	5	4	4" & vbTab & "" & vbTab & "Senior" & vbTab & "Brest" & vbCrLf &
+        "5" & vbTab & "F5" & vbTab & "Eric" & vbTab & "ECHO" & vbTab & "" & vbTab & "5	5	5	5	4	4	5	5" & vbTab & "" & vbTab & "Junior" & vbTab & "Vannes" & vbCrLf
+
+    Friend Shared ReadOnly Property Fenetre As LiguePrincipal
+        Get
+            Return MyProject.Forms.LiguePrincipal
+        End Get
+    End Property
+
+    ''' <summary>Opens the league window and pastes the selection through its import menu.</summary>
+    Friend Shared Sub Importer()
+        Ecran.Remise()
+        Ecran.Executer(Sub()
+                           Clipboard.SetText(Selection)
+                           Fenetre.Show()
+                           Fenetre.ImporterUneSélectionToolStripMenuItem.PerformClick()
+                       End Sub)
+    End Sub
+
+    ''' <summary>Sail, total and the eight races of each row of the ranking.</summary>
+    Private Shared Function Classement() As String()
+        Return Enumerable.Range(0, NombreInscritsWCL()).Select(
+            Function(r) String.Join(" ", Ecran.Ligne(Fenetre.DataGridView1, r).Skip(1).Take(13).Where(Function(v, i) i <> 2 AndAlso i <> 3))).ToArray()
+    End Function
+
+    <Fact>
+    Sub UneSelectionDeTableurDonneLeClassement()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                Assert.Equal(2, NombreCompetitionsWCL())
+                ' 8 races: the two worst results are discarded, shown in Aqua.
+                Assert.Equal({"1 F1 7 1 1 2 1 3 1 2 1", "2 F2 9 2 3 1 2 1 2 1 3", "3 F3 15 3 2 3 4 2 3 3 2",
+                              "4 F4 23 4 4 4 3 5 5 4 4", "5 F5 28 5 5 5 5 4 4 5 5"}, Classement())
+                Dim aqua = Enumerable.Range(6, 8).Where(Function(c) Fenetre.DataGridView1(c, 0).Style.BackColor = Color.Aqua)
+                Assert.Equal({10, 12}, aqua.ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ParEquipeClasseLesClubsSurTroisPilotes()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                Fenetre.RadioButton2.Checked = True
+                Dim grille = Fenetre.DataGridView1
+                ' Brest: 7 + 9 + 23. Quimper and Vannes: one pilot and two absents of (5 + 1) * 6.
+                Assert.Equal({"1", "Brest", "39"}, Ecran.Ligne(grille, 0))
+                Assert.Equal({"", "Jean ALPHA", "7"}, Ecran.Ligne(grille, 1))
+                Assert.Equal({"2", "Quimper", "87"}, Ecran.Ligne(grille, 5))
+                Assert.Equal({"", "absent", "36"}, Ecran.Ligne(grille, 7))
+                Assert.Equal({"3", "Vannes", "100"}, Ecran.Ligne(grille, 10))
+                Fenetre.RadioButton1.Checked = True
+                Assert.Equal("F1", Ecran.Ligne(grille, 0)(2))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub UnClassementEnregistreSeRouvre()
+        Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "ligue test.wcl")
+        Importer()
+        Dim avant As String() = Nothing
+        Ecran.Executer(Sub()
+                           avant = Classement()
+                           Ecran.Fichiers.Enqueue(fichier)
+                           Fenetre.EnregistrerSousToolStripMenuItem.PerformClick()
+                       End Sub)
+        Ecran.Remise()
+        Ecran.Executer(Sub()
+                           Fenetre.Show()
+                           Assert.Empty(Classement())
+                           Ecran.Fichiers.Enqueue(fichier)
+                           Fenetre.OuvrirToolStripMenuItem.PerformClick()
+                           Assert.Equal(avant, Classement())
+                       End Sub)
+        ' The same file given on the command line, through the start window.
+        Ecran.Remise()
+        Ecran.Executer(Sub()
+                           Ecran.LigneDeCommande(fichier.Split(" "c))
+                           MyProject.Forms.Principal_choix.Show()
+                           Assert.True(Fenetre.Visible)
+                           Assert.Equal(avant, Classement())
+                       End Sub)
+    End Sub
+
+    Private Shared Sub Saisir(colonne As Integer, rang As Integer, valeur As Object)
+        Fenetre.DataGridView1.CurrentCell = Fenetre.DataGridView1(colonne, rang)
+        Fenetre.DataGridView1.CurrentCell.Value = valeur
+    End Sub
+
+    <Fact>
+    Sub UneModificationDeLaGrilleReclasse()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                ' A penalty of 10 puts the first pilot behind the third.
+                Saisir(14, 0, "10")
+                Assert.Equal("10", ligueInscrits(7, 0))
+                Assert.Equal({"F2", "F3", "F1"}, Classement().Take(3).Select(Function(l) l.Split(" "c)(1)).ToArray())
+                ' A better score for F5 in race 1: its worst two are now 5 and 5, total 24 - 1.
+                Saisir(6, 4, "1")
+                Assert.StartsWith("5 F5 24 1", Classement()(4))
+                ' Text is refused and the ranking is drawn again from the stored scores.
+                Ecran.Messages.Clear()
+                Saisir(7, 4, "x")
+                Assert.Contains(" Chiffres uniquement", Ecran.Messages)
+                Assert.StartsWith("5 F5 24 1 5", Classement()(4))
+                ' Place and total are not edited.
+                Saisir(5, 0, "1")
+                Assert.Contains(" Donnée non modifiable", Ecran.Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub DeuxPilotesSeRegroupent()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                Dim clic = GetType(LiguePrincipal).GetMethod("DataGridView1_CellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+                ' A right click on the row header of F5, then a left click on the row of F4.
+                clic.Invoke(Fenetre, {Fenetre.DataGridView1, New DataGridViewCellMouseEventArgs(-1, 4, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))})
+                clic.Invoke(Fenetre, {Fenetre.DataGridView1, New DataGridViewCellMouseEventArgs(2, 3, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Assert.Equal(4, NombreInscritsWCL())
+                Assert.Equal("F4", ligueInscrits(5, 3))
+                Assert.Null(ligueInscrits(5, 4))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub LesExportsTiennentLaGrille()
+        Dim xls = IO.Path.Combine(IO.Path.GetTempPath(), "ligue.xls")
+        Dim htm = IO.Path.Combine(IO.Path.GetTempPath(), "ligue.htm")
+        Dim xlsClubs = IO.Path.Combine(IO.Path.GetTempPath(), "ligue clubs.xls")
+        Dim htmClubs = IO.Path.Combine(IO.Path.GetTempPath(), "ligue clubs.htm")
+        Importer()
+        Ecran.Executer(
+            Sub()
+                For Each f In {xls, htm, xlsClubs, htmClubs}
+                    IO.File.Delete(f)
+                Next
+                Ecran.Fichiers.Enqueue(xls)
+                Fenetre.VersFichierXLSToolStripMenuItem.PerformClick()
+                Ecran.Fichiers.Enqueue(htm)
+                Fenetre.VersHtmlToolStripMenuItem.PerformClick()
+                Fenetre.RadioButton2.Checked = True
+                Ecran.Fichiers.Enqueue(xlsClubs)
+                Fenetre.VersFichierXLSToolStripMenuItem.PerformClick()
+                Ecran.Fichiers.Enqueue(htmClubs)
+                Fenetre.VersHtmlToolStripMenuItem.PerformClick()
+            End Sub)
+        Using flux = IO.File.OpenRead(xls)
+            Dim feuille = New HSSFWorkbook(flux).GetSheetAt(0)
+            Assert.Equal("F1", feuille.GetRow(7).GetCell(1).ToString())
+            Assert.Equal("7", feuille.GetRow(7).GetCell(4).ToString())
+            Assert.Equal("ECHO", feuille.GetRow(11).GetCell(3).ToString())
+            Assert.Equal("Vannes", feuille.GetRow(11).GetCell(15).ToString())
+        End Using
+        Using flux = IO.File.OpenRead(xlsClubs)
+            Dim feuille = New HSSFWorkbook(flux).GetSheetAt(0)
+            Assert.Equal("Brest", feuille.GetRow(7).GetCell(1).ToString())
+            Assert.Equal("39", feuille.GetRow(7).GetCell(2).ToString())
+        End Using
+        Dim page = IO.File.ReadAllText(htm)
+        Assert.Contains("ALPHA", page)
+        Assert.Contains("ECHO", page)
+        Assert.Contains("Vannes", IO.File.ReadAllText(htmClubs))
+    End Sub
+
+    <Fact>
+    Sub LesComptesRepondent()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                Ecran.Messages.Clear()
+                Fenetre.CombienDePToolStripMenuItem.PerformClick()
+                Fenetre.CombienDeManchesToolStripMenuItem1.PerformClick()
+                Fenetre.CombienDePilotesToolStripMenuItem1.PerformClick()
+                Fenetre.CombienToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.Equal({"2 compétition(s)", "8 manche(s)", "5 pilotes", "3 clubs"}, Ecran.Messages.ToArray())
+    End Sub
+
+    <Fact>
+    Sub LaRegleDesRetraitsChangeLesTotaux()
+        Importer()
+        Ecran.Executer(
+            Sub()
+                Dim parametres = MyProject.Forms.Dialogpersotouches
+                parametres.Show()
+                ' (8 + 2) \ 6 = 1 result discarded instead of 2.
+                parametres.ComboBoxRegle.SelectedIndex = 2
+                parametres.OK_Button.PerformClick()
+                Fenetre.ReClasserToolStripMenuItem.PerformClick()
+                Assert.Equal(2, optRegleChar)
+                Assert.Equal({"F1 9", "F2 12", "F3 18", "F4 28", "F5 33"}, Classement().Select(Function(l) String.Join(" ", l.Split(" "c).Skip(1).Take(2))).ToArray())
+            End Sub)
+    End Sub
+
+End Class
