@@ -52,6 +52,32 @@ Public Class LigueTests
     End Sub
 
     <Fact>
+    Sub LesEgalitesSeDepartagentSurLesMeilleuresManches()
+        Ecran.Remise()
+        Ecran.Executer(
+            Sub()
+                ligueLieuxCourses(0, 0) = "Brest"
+                ligueLieuxCourses(0, 1) = "14/06/2026"
+                ligueLieuxCourses(0, 2) = "4"
+                ' Four races, one discarded: all three total 6; F11 and F13 keep 1 2 3, F12 keeps 2 2 2.
+                Dim manches = {"1 4 2 3", "2 2 2 4", "2 3 1 5"}
+                For p As Integer = 0 To 2
+                    ligueInscrits(0, p) = CStr(p)
+                    ligueInscrits(5, p) = "F1" & (p + 1)
+                    Dim places = manches(p).Split(" "c)
+                    For m As Integer = 0 To 3
+                        ligueManches(p, 0, m) = places(m)
+                    Next
+                Next
+                ClasserWCL("Ligue")
+                Dim rangs = Enumerable.Range(0, 3).Select(Function(r) Ecran.Ligne(Fenetre.DataGridView1, r)).ToList()
+                Assert.Equal({"6", "6", "6"}, rangs.Select(Function(l) l(5)).ToArray())
+                Assert.Equal({"1", "1", "3"}, rangs.Select(Function(l) l(1)).ToArray())
+                Assert.Equal("F12", rangs(2)(2))
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub ParEquipeClasseLesClubsSurTroisPilotes()
         Importer()
         Ecran.Executer(

@@ -77,6 +77,25 @@ Public Class NationalTests
     End Sub
 
     <Fact>
+    Sub UnClassementDeLigueSeModifieAvantSonAjout()
+        LigueTests.Importer()
+        Dim ligueA = Enregistrer("ligue A.wcl")
+        Ecran.Remise()
+        Ecran.Executer(
+            Sub()
+                Dim ligue = MyProject.Forms.NationalResultatsWCL
+                ligue.Show()
+                Ecran.Fichiers.Enqueue(ligueA)
+                ligue.OuvrirWCLpourCNP()
+                Assert.Equal("F1", Ecran.Ligne(ligue.DataGridView1, 0)(2))
+                ' A penalty of 10 puts F1 third, in this window's grid.
+                ligue.DataGridView1.CurrentCell = ligue.DataGridView1(14, 0)
+                ligue.DataGridView1.CurrentCell.Value = "10"
+                Assert.Equal({"F2", "F3", "F1"}, Enumerable.Range(0, 3).Select(Function(r) Ecran.Ligne(ligue.DataGridView1, r)(2)).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub UnClassementNationalEnregistreSeRouvre()
         DeuxLigues()
         Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "national test.wcn")
@@ -157,7 +176,6 @@ Public Class NationalTests
         DeuxLigues()
         Ecran.Executer(
             Sub()
-                Fenetre.RadioButton2.Checked = True
                 Ecran.Actions.Enqueue(Sub(f)
                                           Dim dialogue = CType(f, DialogChercherRemplacer)
                                           dialogue.ListBox1.SelectedItem = "Quimper"
@@ -166,9 +184,9 @@ Public Class NationalTests
                                           dialogue.Cancel_Button.PerformClick()
                                       End Sub)
                 Fenetre.RechercherRemplacerClubsToolStripMenuItem.PerformClick()
-                Assert.Equal("Lorient", nationalInscrits(6, Array.IndexOf(Enumerable.Range(0, 7).Select(Function(i) nationalInscrits(5, i)).ToArray(), "F3")))
-                ' The national ranking is drawn again; its clubs now count F3 for Lorient: 0 + 4 + 6.
-                Fenetre.RadioButton1.Checked = True
+                ' The national ranking is drawn again with the new club.
+                Assert.Equal("Lorient", Ecran.Ligne(Fenetre.DataGridView1, Array.IndexOf(Classement(), "F3 4"))(8))
+                ' Its clubs now count F3 for Lorient: 0 + 4 + 6.
                 Fenetre.RadioButton2.Checked = True
                 Dim clubs = Enumerable.Range(0, Fenetre.DataGridView1.RowCount).Select(Function(r) Ecran.Ligne(Fenetre.DataGridView1, r)).ToList()
                 Assert.Equal("10", clubs.First(Function(l) l(1) = "Lorient")(2))
