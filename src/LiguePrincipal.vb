@@ -197,6 +197,7 @@ Public Class LiguePrincipal
                 End If
             Next i
         Next j
+        DataGridView1.Invalidate() ' Mono does not repaint a cell whose style changes
         ModifEnCours = True
     End Sub
 

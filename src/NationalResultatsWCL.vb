@@ -199,6 +199,7 @@ Partial Public Class NationalResultatsWCL
                 End If
             Next i
         Next j
+        DataGridView1.Invalidate() ' Mono does not repaint a cell whose style changes
         ModifEnCours = True
     End Sub
 
