@@ -89,6 +89,9 @@ Module serialisation
     Try
       Dim obj As New System.Runtime.Serialization.Formatters.Soap.SoapFormatter
       obj.AssemblyFormat = Runtime.Serialization.Formatters.FormatterAssemblyStyle.Simple
+      Dim substituts As New Runtime.Serialization.SurrogateSelector
+      substituts.AddSurrogate(GetType(Date), New Runtime.Serialization.StreamingContext(Runtime.Serialization.StreamingContextStates.All), New SubstitutDate)
+      obj.SurrogateSelector = substituts
       Dim binFile As IO.Stream = IO.File.OpenRead(nomfichier)
       ensemble = CType(obj.Deserialize(binFile), Object())
       binFile.Close()
@@ -97,6 +100,21 @@ Module serialisation
     End Try
     System.Windows.Forms.Application.DoEvents()
   End Sub
+
+  ''' <summary>
+  ''' Mono's SoapFormatter hands each date it reads to DateTime's serialization constructor with no
+  ''' SerializationInfo, which throws: this surrogate keeps the date as it was read.
+  ''' </summary>
+  Private Class SubstitutDate
+    Implements Runtime.Serialization.ISerializationSurrogate
+
+    Public Sub GetObjectData(obj As Object, info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext) Implements Runtime.Serialization.ISerializationSurrogate.GetObjectData
+    End Sub
+
+    Public Function SetObjectData(obj As Object, info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext, selector As Runtime.Serialization.ISurrogateSelector) As Object Implements Runtime.Serialization.ISerializationSurrogate.SetObjectData
+      Return obj
+    End Function
+  End Class
 
   Public Sub diviser()
     inscrits = CType(ensemble(0), String(,))

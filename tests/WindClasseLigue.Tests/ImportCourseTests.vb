@@ -5,7 +5,7 @@
 Public Class ImportCourseTests
 
     ''' <summary>
-    ''' What chargertout reads from a .wpf: four pilots, group 0 (Mini 4, Classe 5) with three
+    ''' A .wpf's content: four pilots, group 0 (Mini 4, Classe 5) with three
     ''' races, group 1 (Standart) with none. Each passage is a lap of the pilot whose row it names.
     ''' </summary>
     Private Shared Sub RemplirEnsemble()
@@ -35,13 +35,19 @@ Public Class ImportCourseTests
         serialisation.ensemble = New Object() {gens, passages, groupes, compet}
     End Sub
 
+    ''' <summary>Writes that race file with the program's own sauvertout, then adds it from the league window's menu.</summary>
     Private Shared Sub Charger(groupe As Integer)
         RemplirEnsemble()
-        diviser()
-        detassermanches()
-        Ecran.Actions.Enqueue(Sub(f) CType(f, Dialogchoixclasse).ListBox1.SelectedIndex = groupe)
-        Assert.Equal(DialogResult.OK, MyProject.Forms.Dialogchoixclasse.ShowDialog())
-        MyProject.Forms.resultats.Show()
+        Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "course")
+        sauvertout(fichier)
+        serialisation.ensemble = New Object(3) {}
+        MyProject.Forms.LiguePrincipal.Show()
+        Ecran.Fichiers.Enqueue(fichier & ".wpf")
+        ' A read that fails shows its message in place of the class group dialog.
+        Ecran.Actions.Enqueue(Sub(f)
+                                  If TypeOf f Is Dialogchoixclasse Then CType(f, Dialogchoixclasse).ListBox1.SelectedIndex = groupe Else f.Close()
+                              End Sub)
+        MyProject.Forms.LiguePrincipal.FichierWindPointageWpfToolStripMenuItem.PerformClick()
     End Sub
 
     <Fact>
