@@ -332,13 +332,19 @@ Public Class LiguePrincipal
     End Sub
     Private Sub VersionToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VersionToolStripMenuItem.Click
         Try
-            MsgBox("Version : " & My.Application.Deployment.UpdatedVersion.ToString)
+            MsgBox("Version : " & VersionDeploiement())
         Catch ex As Exception
             MsgBox("La Version n'est pas possible à obtenir dans cette configuration." & vbCrLf & vbLf & _
                    "Redémarrez WindClasseLigue avec l'icone du menu démarrer pour obtenir la version.")
         End Try
 
     End Sub
+
+    ' Mono has no ApplicationDeployment: the method that names it fails as it is compiled, so the
+    ' Try above must call it.
+    Private Function VersionDeploiement() As String
+        Return My.Application.Deployment.UpdatedVersion.ToString
+    End Function
 
     Private Sub ListeDesInscritsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListeDesInscritsToolStripMenuItem.Click
         LigueInscriptions.Show()

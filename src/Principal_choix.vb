@@ -16,6 +16,9 @@ Public Class Principal_choix
 
     Private Sub Principal_choix_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        ' The limits saved in Paramètres.
+        nbMaxCourses = My.Settings.nbMaxCourses
+        nbMaxManchesCourse = My.Settings.nbMaxManchesCourse
         TexteTitre.Text = "Logiciel de calcul des classements régionaux et nationaux à partir des fichiers du logiciel WindPointage." & vbLf & "Conforme aux règlements de la F.F.C.V."
         ' A .wcl or .wcn file given on the command line opens its form.
         ChargeFichierCliqué()

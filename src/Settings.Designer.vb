@@ -41,6 +41,15 @@ Partial Friend NotInheritable Class Settings
             Return defaultInstance
         End Get
     End Property
+
+    ' Mono writes a setting still at its default value as an empty value: each value is set again
+    ' before a save, so that it is written as it stands.
+    Protected Overrides Sub OnSettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs)
+        For Each valeur As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+            valeur.PropertyValue = valeur.PropertyValue
+        Next
+        MyBase.OnSettingsSaving(sender, e)
+    End Sub
     
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

@@ -25,7 +25,7 @@ Module LigueIcones
         IwshType = Type.GetTypeFromCLSID(iwshGuid)
         shell = CreateObject("WScript.Shell")
         oLink = CType(shell.CreateShortcut(My.Computer.FileSystem.SpecialDirectories.Desktop + "\ Répertoire WindClasseLigue.lnk"), IWshRuntimeLibrary.WshShortcut)
-        oLink.TargetPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\windPointage\Classement Ligue\"
+        oLink.TargetPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\WP-data\Classement Ligue\"
         oLink.IconLocation = Application.StartupPath & "\wclicorep.ico"
         oLink.Save()
     End Sub

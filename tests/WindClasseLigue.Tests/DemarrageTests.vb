@@ -34,7 +34,29 @@ Public Class DemarrageTests
             Assert.Equal("/opt/wcl.exe %L", cle.GetValue(""))
         End Using
         Assert.Equal("Fichier classement de Ligue WindClasseLigue", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".wcl").GetValue(""))
-        Assert.Contains("TargetPath=", IO.File.ReadAllText(raccourci))
+        Assert.Contains("TargetPath=" & My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\", IO.File.ReadAllText(raccourci))
+    End Sub
+
+    <Fact>
+    Sub LesParametresSEnregistrentSansPerdreLesTitres()
+        Dim reglages = WindowsApplication1.Settings.Default
+        Ecran.Executer(
+            Sub()
+                Dim dialogue = MyProject.Forms.Dialogpersotouches
+                dialogue.Show()
+                dialogue.NumericCourses.Value = 3
+                dialogue.OK_Button.PerformClick()
+            End Sub)
+        ' Read again from the saved file: the limit set, and the titles left at their default.
+        Dim relus = New WindowsApplication1.Settings()
+        Try
+            Assert.Equal(3, relus.nbMaxCourses)
+            Assert.StartsWith("Promo,Promo Junior,", relus.ClassesEtCategories)
+        Finally
+            reglages.nbMaxCourses = 10
+            reglages.Save()
+            nbMaxCourses = 10
+        End Try
     End Sub
 
 End Class

@@ -201,6 +201,7 @@ Public Class LigueTests
             Assert.Equal("39", feuille.GetRow(7).GetCell(2).ToString())
         End Using
         Dim page = IO.File.ReadAllText(htm)
+        Assert.Contains("Prénom", page)
         Assert.Contains("ALPHA", page)
         Assert.Contains("ECHO", page)
         Assert.Contains("Vannes", IO.File.ReadAllText(htmClubs))
@@ -216,8 +217,11 @@ Public Class LigueTests
                 Fenetre.CombienDeManchesToolStripMenuItem1.PerformClick()
                 Fenetre.CombienDePilotesToolStripMenuItem1.PerformClick()
                 Fenetre.CombienToolStripMenuItem.PerformClick()
+                Fenetre.VersionToolStripMenuItem.PerformClick()
             End Sub)
-        Assert.Equal({"2 compétition(s)", "8 manche(s)", "5 pilotes", "3 clubs"}, Ecran.Messages.ToArray())
+        Assert.Equal({"2 compétition(s)", "8 manche(s)", "5 pilotes", "3 clubs"}, Ecran.Messages.Take(4).ToArray())
+        ' Not deployed: the handler's own message.
+        Assert.StartsWith("La Version n'est pas possible à obtenir", Ecran.Messages(4))
     End Sub
 
     <Fact>
