@@ -57,6 +57,8 @@ Public Class LigueInscriptions
             .Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
             .Columns(0).Visible = True
+            ' The array index is never typed: read-only, Mono's EditOnEnter cannot empty it.
+            .Columns(0).ReadOnly = True
             .AlternatingRowsDefaultCellStyle.BackColor = Color.Azure
 
 
@@ -75,7 +77,14 @@ Public Class LigueInscriptions
 
         Application.DoEvents()
     End Sub
-    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+    ' Mono raises no CellMouseClick for a click on a row header: every click comes here and goes on
+    ' to the handler below with its cell.
+    Private Sub DataGridView1_MouseClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseClick
+        Dim cellule = DataGridView1.HitTest(e.X, e.Y)
+        DataGridView1_CellMouseClick(sender, New DataGridViewCellMouseEventArgs(cellule.ColumnIndex, cellule.RowIndex, e.X, e.Y, e))
+    End Sub
+
+    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
 
         'pour regrouper 2 lignes
         If e.Button = Windows.Forms.MouseButtons.Right Then ' clic droit souris

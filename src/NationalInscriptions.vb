@@ -60,7 +60,14 @@ Public Class NationalInscriptions
         Application.DoEvents()
     End Sub
 
-    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+    ' Mono raises no CellMouseClick for a click on a row header: every click comes here and goes on
+    ' to the handler below with its cell.
+    Private Sub DataGridView1_MouseClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseClick
+        Dim cellule = DataGridView1.HitTest(e.X, e.Y)
+        DataGridView1_CellMouseClick(sender, New DataGridViewCellMouseEventArgs(cellule.ColumnIndex, cellule.RowIndex, e.X, e.Y, e))
+    End Sub
+
+    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
 

@@ -245,7 +245,14 @@ Partial Public Class NationalResultatsWCL
     End Sub
 
 
-    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+    ' Mono raises no CellMouseClick for a click on a row header: every click comes here and goes on
+    ' to the handler below with its cell.
+    Private Sub DataGridView1_MouseClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseClick
+        Dim cellule = DataGridView1.HitTest(e.X, e.Y)
+        DataGridView1_CellMouseClick(sender, New DataGridViewCellMouseEventArgs(cellule.ColumnIndex, cellule.RowIndex, e.X, e.Y, e))
+    End Sub
+
+    Private Sub DataGridView1_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
 
 
         If RadioButton2.Checked Then Exit Sub 'ne pas autoriser le traitement individuel si classement par équipe

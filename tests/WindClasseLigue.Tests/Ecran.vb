@@ -33,6 +33,8 @@ Public Module Ecran
                      ReDim nationalLieuxCourses(nbMaxCourses, 3)
                      optRegleChar = 0
                      MyProject.Forms.identitecompet.razcompetition()
+                     ' The merge dialog is shown modal by one window and modeless by another: a fresh one.
+                     MyProject.Forms.LigueDialogRegroupement = Nothing
                      WindowsApplication1.Settings.Default.LanceAutoApp = False
                      WindowsApplication1.Settings.Default.AfficheRepDest = False
                      LigneDeCommande()
@@ -77,6 +79,13 @@ Public Module Ecran
                                           End Try
                                       End Sub))
         If erreur IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erreur).Throw()
+    End Sub
+
+    ''' <summary>A mouse click on a grid's cell, or on its row header for column -1, where the user makes it.</summary>
+    Public Sub Cliquer(grille As DataGridView, colonne As Integer, rang As Integer, bouton As MouseButtons)
+        Dim ligne = grille.GetRowDisplayRectangle(rang, False)
+        Dim x = If(colonne = -1, grille.RowHeadersWidth \ 2, grille.GetColumnDisplayRectangle(colonne, False).X + 2)
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grille, {New MouseEventArgs(bouton, 1, x, ligne.Y + ligne.Height \ 2, 0)})
     End Sub
 
     Private Iterator Function Controles(parent As Control) As IEnumerable(Of Control)

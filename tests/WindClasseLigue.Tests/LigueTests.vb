@@ -156,10 +156,9 @@ Public Class LigueTests
         Importer()
         Ecran.Executer(
             Sub()
-                Dim clic = GetType(LiguePrincipal).GetMethod("DataGridView1_CellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
                 ' A right click on the row header of F5, then a left click on the row of F4.
-                clic.Invoke(Fenetre, {Fenetre.DataGridView1, New DataGridViewCellMouseEventArgs(-1, 4, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))})
-                clic.Invoke(Fenetre, {Fenetre.DataGridView1, New DataGridViewCellMouseEventArgs(2, 3, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Ecran.Cliquer(Fenetre.DataGridView1, -1, 4, MouseButtons.Right)
+                Ecran.Cliquer(Fenetre.DataGridView1, 2, 3, MouseButtons.Left)
                 Assert.Equal(4, NombreInscritsWCL())
                 Assert.Equal("F4", ligueInscrits(5, 3))
                 Assert.Null(ligueInscrits(5, 4))

@@ -205,9 +205,8 @@ Public Class NationalTests
                 Assert.Equal(7, grille.RowCount)
                 Assert.Contains("HOTEL", Enumerable.Range(0, 7).Select(Function(r) Ecran.Ligne(grille, r)(1)))
                 ' Merging two national entrants leaves six, and the national ranking is drawn again.
-                Dim clic = GetType(NationalInscriptions).GetMethod("DataGridView1_CellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-                clic.Invoke(inscrits, {grille, New DataGridViewCellMouseEventArgs(-1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))})
-                clic.Invoke(inscrits, {grille, New DataGridViewCellMouseEventArgs(1, 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Ecran.Cliquer(grille, -1, 0, MouseButtons.Right)
+                Ecran.Cliquer(grille, 1, 1, MouseButtons.Left)
                 Assert.Equal(6, NombreInscritsWCN())
                 Assert.Equal(6, grille.RowCount)
                 Assert.Equal(6, Classement().Length)
