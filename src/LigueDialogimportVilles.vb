@@ -119,8 +119,8 @@ Public Class LigueDialogimportVilles
                 Else
                     MsgBox("    Format de date incorrect    " & ChrW(13) & ChrW(13) & "    format autorisé: jj/mm/aa    ", MsgBoxStyle.Exclamation, "Classement de Ligue")
                     ' Rebuilding the grid from ligueLieuxCourses, which still holds the earlier
-                    ' value, undoes the rejected edit.
-                    RemplirDatagridVilles()
+                    ' value, undoes the rejected edit: once the edit is over, or Mono commits it again.
+                    BeginInvoke(New MethodInvoker(AddressOf RemplirDatagridVilles))
                 End If
 
             Case 2 ' Nb manches
@@ -131,7 +131,7 @@ Public Class LigueDialogimportVilles
                     MsgBox("    Chiffres uniquement    " & ChrW(13) & ChrW(13) & "    valeurs autorisées: de 1 à 20    ", MsgBoxStyle.Exclamation, "Classement de Ligue")
                     ' This is the same revert as for the date, so the stored heat count is left
                     ' unchanged.
-                    RemplirDatagridVilles()
+                    BeginInvoke(New MethodInvoker(AddressOf RemplirDatagridVilles))
                 End If
 
         End Select

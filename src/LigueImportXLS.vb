@@ -10,7 +10,8 @@ Module LigueImportXLS
         Dim lignes As String()
         Dim x As Integer = 0
         Dim monDataObject As New DataObject
-        monDataObject = Clipboard.GetDataObject()
+        ' Mono gives Nothing for an empty clipboard, where Windows gives an empty data object.
+        monDataObject = If(Clipboard.GetDataObject(), monDataObject)
         ' Spreadsheet text has rows ending in CR LF and cells separated by tabs, so the CR stays
         ' on each row's last cell until the trim below.
         lignes = Split(monDataObject.GetText(), Chr(10))

@@ -164,8 +164,8 @@ Public Class NationalDialogimportVilles
                 Else
                     MsgBox("    Format de date incorrect    " & vbCr & vbCr & "    format autorisé: jj/mm/aa    ", MsgBoxStyle.Exclamation, "Classement de Ligue")
                     ' The array holds only accepted values, so refilling the grid puts back the
-                    ' last valid entry.
-                    RemplirDatagridVilles()
+                    ' last valid entry: once the edit is over, or Mono commits it again.
+                    BeginInvoke(New MethodInvoker(AddressOf RemplirDatagridVilles))
                 End If
 
             ' Only whole numbers from 1 to 20 are accepted.
@@ -181,7 +181,7 @@ Public Class NationalDialogimportVilles
 
                 Else
                     MsgBox("    Chiffres uniquement    " & vbCr & vbCr & "    valeurs autorisées: de 1 à 20    ", MsgBoxStyle.Exclamation, "Classement de Ligue")
-                    RemplirDatagridVilles()
+                    BeginInvoke(New MethodInvoker(AddressOf RemplirDatagridVilles))
 
                 End If
                 '------------------------------------------------------------------

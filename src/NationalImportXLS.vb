@@ -16,7 +16,8 @@ Module NationalImportXLS
         Dim MesDonnées As New DataObject()
         Dim x, y, z As Integer
         Dim i As Integer = 0
-        MesDonnées = Clipboard.GetDataObject
+        ' Mono gives Nothing for an empty clipboard, where Windows gives an empty data object.
+        MesDonnées = If(Clipboard.GetDataObject, MesDonnées)
 
         ' Spreadsheet rows end in CR LF, so splitting on LF leaves a CR on each row's last cell,
         ' trimmed below.

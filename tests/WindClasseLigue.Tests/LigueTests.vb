@@ -52,6 +52,50 @@ Public Class LigueTests
     End Sub
 
     <Fact>
+    Sub UnPressePapiersVideDonneSonMessage()
+        Ecran.Remise()
+        Ecran.Executer(
+            Sub()
+                Clipboard.Clear()
+                Fenetre.Show()
+                Fenetre.ImporterUneSélectionToolStripMenuItem.PerformClick()
+                MyProject.Forms.NationalPrincipal.Show()
+                MyProject.Forms.NationalPrincipal.ImporterUneSélectionToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.Equal(2, Ecran.Messages.Where(Function(m) m.Contains("minimum de colonnes requis")).Count())
+    End Sub
+
+    <Fact>
+    Sub UneDateFausseEstRefuseeUneFois()
+        Dim avant As Object = Nothing, apres As Object = Nothing
+        Ecran.Remise()
+        Ecran.Actions.Enqueue(Sub(f) CType(f, LigueDialogImport).OK_Button.PerformClick())
+        ' The venues dialog: a date typed in another format, then OK.
+        Ecran.Actions.Enqueue(
+            Sub(f)
+                Dim villes = CType(f, LigueDialogimportVilles)
+                Dim grille = villes.DataGridView1
+                avant = grille(1, 0).Value
+                grille.CurrentCell = grille(1, 0)
+                grille.BeginEdit(True)
+                grille.EditingControl.Text = "14-06-2026"
+                grille.EndEdit()
+                Application.DoEvents()
+                apres = grille(1, 0).Value
+                villes.OK_Button.PerformClick()
+            End Sub)
+        Ecran.Executer(
+            Sub()
+                Clipboard.SetText(Selection)
+                Fenetre.Show()
+                Fenetre.ImporterUneSélectionToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.Equal(1, Ecran.Messages.Where(Function(m) m.Contains("Format de date incorrect")).Count())
+        Assert.Equal(avant, apres)
+        Assert.Equal(Today, CDate(ligueLieuxCourses(0, 1)))
+    End Sub
+
+    <Fact>
     Sub LesEgalitesSeDepartagentSurLesMeilleuresManches()
         Ecran.Remise()
         Ecran.Executer(
