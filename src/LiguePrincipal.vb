@@ -26,6 +26,7 @@ Public Class LiguePrincipal
             .Columns(0).Name = "Ville"
             .Columns(1).Name = "date"
             .Columns(2).Name = "Nb manches"
+            .Columns(2).ReadOnly = True    ' the towns and the dates are changed here, not the race count
 
             DataGridView2.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'couleurs alternées pour alléger en couleur
             DataGridView2.ColumnHeadersDefaultCellStyle.BackColor = Color.Navy
@@ -606,11 +607,11 @@ Public Class LiguePrincipal
     Private Sub DataGridView2_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
         If ModifEnCours = False Then Exit Sub
         Dim ligneSource As Integer = DataGridView2.CurrentCellAddress.Y
-        Dim colonneSource As Integer = 0
+        Dim colonneSource As Integer = DataGridView2.CurrentCellAddress.X
         beepbeep()
         Dim resmsgBox As System.Int32 = MsgBox(" Nouvelle valeur:  " + CStr(DataGridView2.CurrentCell.Value) + vbCr + vbCr + " confirmez-vous la modification ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "modification ")
         If resmsgBox = vbNo Then Exit Sub
-        ligueLieuxCourses(ligneSource, 0) = DataGridView2.CurrentCell.Value    'modifie avec la nouvelle valeur
+        ligueLieuxCourses(ligneSource, colonneSource) = DataGridView2.CurrentCell.Value    'modifie avec la nouvelle valeur
         
 
     End Sub

@@ -139,7 +139,7 @@ Module NationalClassementHTM
             Else
                 TempoHTML += "<div align = center>" & nationalLieuxCourses(i, 0) & "  " & _
                     CDate(nationalLieuxCourses(i, 1)).ToString("d/MM/yy") & "  " & _
-                    ligueLieuxCourses(i, 2) & " manches </div>"
+                    nationalLieuxCourses(i, 2) & " manches </div>"
             End If
         Next
     End Sub

@@ -192,6 +192,11 @@ Public Class LigueTests
                 ' Place and total are not edited.
                 Saisir(5, 0, "1")
                 Assert.Contains(" Donnée non modifiable", Ecran.Messages)
+                ' A date typed over the first competition's is its date; the town stays.
+                Dim ville = ligueLieuxCourses(0, 0)
+                Fenetre.DataGridView2.CurrentCell = Fenetre.DataGridView2(1, 0)
+                Fenetre.DataGridView2.CurrentCell.Value = "14/06/26"
+                Assert.Equal({ville, "14/06/26"}, {ligueLieuxCourses(0, 0), ligueLieuxCourses(0, 1)})
             End Sub)
     End Sub
 

@@ -123,6 +123,7 @@ Public Class NationalTests
 
     <Fact>
     Sub UneSelectionDeTableurSImporte()
+        Dim htm = IO.Path.Combine(IO.Path.GetTempPath(), "national importé.htm")
         Ecran.Remise()
         Ecran.Executer(
             Sub()
@@ -134,7 +135,15 @@ Public Class NationalTests
                 ' Two races, none discarded: 3 + 0 and 3 + 3 + 6.
                 Assert.Equal({"F8 3", "F9 12"}, Classement())
                 Assert.Equal({"2", "1"}, Ecran.Ligne(Fenetre.DataGridView1, 1).Skip(6).Take(2).ToArray())
+                ' A score typed into the grid, once confirmed, changes the total: 5 + 1 + 3 + 6.
+                Fenetre.DataGridView1.CurrentCell = Fenetre.DataGridView1(6, 1)
+                Fenetre.DataGridView1.CurrentCell.Value = "5"
+                Assert.Equal({"F8 3", "F9 15"}, Classement())
+                Ecran.Fichiers.Enqueue(htm)
+                Fenetre.VersHtmlToolStripMenuItem.PerformClick()
             End Sub)
+        ' The competition's line in the web page names its race count.
+        Assert.Contains("importXLS  " & Today.ToString("d/MM/yy") & "  2 manches </div>", IO.File.ReadAllText(htm))
     End Sub
 
     <Fact>
