@@ -217,8 +217,8 @@ Public Class LiguePrincipal
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString = False Then
             My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\".ToString)
         End If
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString() Then
-            My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\tempo.wpf").ToString())
+        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString() Then
+            My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
         End If
         My.Computer.FileSystem.CopyFile(fileName, My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         Dim fichlus As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())

@@ -42,6 +42,9 @@ Public Class ImportCourseTests
         sauvertout(fichier)
         serialisation.ensemble = New Object(3) {}
         MyProject.Forms.LiguePrincipal.Show()
+        ' The working copy left by an import that did not end does not stop the next one.
+        Dim dossier = IO.Directory.CreateDirectory(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "WP-data", "Classement Ligue"))
+        IO.File.WriteAllText(IO.Path.Combine(dossier.FullName, "Tempo.wpf"), "")
         Ecran.Fichiers.Enqueue(fichier & ".wpf")
         ' A read that fails shows its message in place of the class group dialog.
         Ecran.Actions.Enqueue(Sub(f)
