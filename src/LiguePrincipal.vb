@@ -435,6 +435,8 @@ Public Class LiguePrincipal
 
                     Timer1.Interval = 1000
                     Timer1.Start()
+                    ' After a ShowDialog elsewhere its DialogResult is still Cancel: it is read just below.
+                    LigueDialogRegroupement.DialogResult = Windows.Forms.DialogResult.None
                     LigueDialogRegroupement.Show()
 
                     DesactiverTout()                                            'blocage du menustrip affichage

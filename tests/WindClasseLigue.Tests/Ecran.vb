@@ -33,8 +33,6 @@ Public Module Ecran
                      ReDim nationalLieuxCourses(nbMaxCourses, 3)
                      optRegleChar = 0
                      MyProject.Forms.identitecompet.razcompetition()
-                     ' The merge dialog is shown modal by one window and modeless by another: a fresh one.
-                     MyProject.Forms.LigueDialogRegroupement = Nothing
                      WindowsApplication1.Settings.Default.LanceAutoApp = False
                      WindowsApplication1.Settings.Default.AfficheRepDest = False
                      LigneDeCommande()

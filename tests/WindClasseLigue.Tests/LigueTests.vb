@@ -205,12 +205,18 @@ Public Class LigueTests
         Importer()
         Ecran.Executer(
             Sub()
-                ' A right click on the row header of F5, then a left click on the row of F4.
-                Ecran.Cliquer(Fenetre.DataGridView1, -1, 4, MouseButtons.Right)
-                Ecran.Cliquer(Fenetre.DataGridView1, 2, 3, MouseButtons.Left)
+                ' In the entrants window (last entrant first), F5 goes into F4.
+                Fenetre.InscritsToolStripMenuItem.PerformClick()
+                Dim inscrits = MyProject.Forms.LigueInscriptions.DataGridView1
+                Ecran.Cliquer(inscrits, -1, 0, MouseButtons.Right)
+                Ecran.Cliquer(inscrits, 1, 1, MouseButtons.Left)
                 Assert.Equal(4, NombreInscritsWCL())
-                Assert.Equal("F4", ligueInscrits(5, 3))
-                Assert.Null(ligueInscrits(5, 4))
+                ' Then in the league window: a right click on the row header of F4, a left click on the row of F3.
+                Ecran.Cliquer(Fenetre.DataGridView1, -1, 3, MouseButtons.Right)
+                Ecran.Cliquer(Fenetre.DataGridView1, 2, 2, MouseButtons.Left)
+                Assert.Equal(3, NombreInscritsWCL())
+                Assert.Equal("F3", ligueInscrits(5, 2))
+                Assert.Null(ligueInscrits(5, 3))
             End Sub)
     End Sub
 
