@@ -82,6 +82,8 @@ Module LigueSerialiser
         Longueur1 = ligueManchesImport.GetUpperBound(0)
         Longueur2 = ligueManchesImport.GetUpperBound(1)
         Longueur3 = ligueManchesImport.GetUpperBound(2)
+        ' A file saved with higher limits than the present ones: the target is sized to hold it.
+        ReDim ligueManches(Math.Max(ligueManches.GetUpperBound(0), Longueur1), Math.Max(ligueManches.GetUpperBound(1), Longueur2), Math.Max(ligueManches.GetUpperBound(2), Longueur3))
 
         For i As Integer = 0 To Longueur1 - 1
             For j As Integer = 0 To Longueur2 - 1
@@ -100,6 +102,7 @@ Module LigueSerialiser
         nationalInscrits = EnsembleWCN(0)
         nationalLieuxCourses = EnsembleWCN(1)
         nationalManchesImport = EnsembleWCN(2)
+        ReDim nationalManches(Math.Max(nationalManches.GetUpperBound(0), nationalManchesImport.GetUpperBound(0)), Math.Max(nationalManches.GetUpperBound(1), nationalManchesImport.GetUpperBound(1)), Math.Max(nationalManches.GetUpperBound(2), nationalManchesImport.GetUpperBound(2)))
         For i As Integer = 0 To nationalManchesImport.GetUpperBound(0) - 1
             For j As Integer = 0 To nationalManchesImport.GetUpperBound(1) - 1
                 For k As Integer = 0 To nationalManchesImport.GetUpperBound(2) - 1

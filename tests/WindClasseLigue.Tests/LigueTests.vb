@@ -165,6 +165,21 @@ Public Class LigueTests
                            Assert.True(Fenetre.Visible)
                            Assert.Equal(avant, Classement())
                        End Sub)
+        ' Opened again once the limits are lowered below the file's (saved with 10 and 20).
+        Ecran.Remise()
+        Ecran.Executer(Sub()
+                           nbMaxCourses = 3
+                           nbMaxManchesCourse = 10
+                           Try
+                               Fenetre.Show()
+                               Ecran.Fichiers.Enqueue(fichier)
+                               Fenetre.OuvrirToolStripMenuItem.PerformClick()
+                               Assert.Equal(avant, Classement())
+                           Finally
+                               nbMaxCourses = 10
+                               nbMaxManchesCourse = 20
+                           End Try
+                       End Sub)
     End Sub
 
     Private Shared Sub Saisir(colonne As Integer, rang As Integer, valeur As Object)
