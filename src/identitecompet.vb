@@ -31,7 +31,7 @@ Public Class identitecompet
         detassermanches()
         ' Dialogchoixclasse sets numClasse; its Suite button returns Cancel.
         If Dialogchoixclasse.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
-        resultats.Show()
+        resultats.ShowDialog()
     End Sub
 
 End Class

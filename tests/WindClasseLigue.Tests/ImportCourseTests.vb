@@ -35,8 +35,11 @@ Public Class ImportCourseTests
         serialisation.ensemble = New Object() {gens, passages, groupes, compet}
     End Sub
 
-    ''' <summary>Writes that race file with the program's own sauvertout, then adds it from the league window's menu.</summary>
-    Private Shared Sub Charger(groupe As Integer)
+    ''' <summary>
+    ''' Writes that race file with the program's own sauvertout, then adds it from the league window's
+    ''' menu; dansResultats runs in resultats.
+    ''' </summary>
+    Private Shared Sub Charger(groupe As Integer, Optional dansResultats As Action(Of resultats) = Nothing)
         RemplirEnsemble()
         Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "course")
         sauvertout(fichier)
@@ -50,7 +53,24 @@ Public Class ImportCourseTests
         Ecran.Actions.Enqueue(Sub(f)
                                   If TypeOf f Is Dialogchoixclasse Then CType(f, Dialogchoixclasse).ListBox1.SelectedIndex = groupe Else f.Close()
                               End Sub)
+        ' resultats is modal: Ecran leaves it open, and the test's part runs once its Load is over.
+        Dim erreur As Exception = Nothing
+        Dim fenetre = MyProject.Forms.resultats
+        Dim faire As EventHandler = Sub() fenetre.BeginInvoke(New MethodInvoker(Sub()
+                                                                                   Try
+                                                                                       dansResultats(fenetre)
+                                                                                   Catch ex As Exception
+                                                                                       erreur = ex
+                                                                                       fenetre.Close()
+                                                                                   End Try
+                                                                               End Sub))
+        If dansResultats IsNot Nothing Then
+            Ecran.Actions.Enqueue(Sub(f) Return)
+            AddHandler fenetre.Load, faire
+        End If
         MyProject.Forms.LiguePrincipal.FichierWindPointageWpfToolStripMenuItem.PerformClick()
+        RemoveHandler fenetre.Load, faire
+        If erreur IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erreur).Throw()
     End Sub
 
     <Fact>
@@ -58,33 +78,35 @@ Public Class ImportCourseTests
         Ecran.Remise()
         Ecran.Executer(
             Sub()
-                Charger(0)
-                Dim grille = MyProject.Forms.resultats.DataGridView1
-                ' place, sail, first name, name, races 1 to 3, total
-                Dim attendu = {"1 F101 1 2 1 4", "2 F102 2 1 2 5", "3 F103 3 3 4 10", "4 F104 4 5 3 12"}
-                For r As Integer = 0 To 3
-                    Dim l = Ecran.Ligne(grille, r)
-                    Assert.Equal(attendu(r), String.Join(" ", {l(0), l(1), l(4), l(5), l(6), l(24)}))
-                Next
-                ' Only Classe 5: pilot 4 now wins race 3 and scores 3 (two pilots + 1) in race 2.
-                Dim classes = MyProject.Forms.resultats.ListBox2
-                classes.ClearSelected()
-                classes.SelectedItem = "Classe 5"
-                Assert.Equal(2, grille.RowCount)
-                Assert.Equal("1 F103 1 1 2 4", String.Join(" ", Ecran.Ligne(grille, 0).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
-                Assert.Equal("2 F104 2 3 1 6", String.Join(" ", Ecran.Ligne(grille, 1).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
-                ' Only the Junior category: pilot 1 alone.
-                Dim categories = MyProject.Forms.resultats.ListBox1
-                classes.ClearSelected()
-                classes.SelectedIndex = 0
-                categories.ClearSelected()
-                categories.SelectedItem = "Junior"
-                Assert.Equal(1, grille.RowCount)
-                Assert.Equal("F101", Ecran.Ligne(grille, 0)(1))
+                Charger(0, Sub(fenetre)
+                    Dim grille = fenetre.DataGridView1
+                    ' place, sail, first name, name, races 1 to 3, total
+                    Dim attendu = {"1 F101 1 2 1 4", "2 F102 2 1 2 5", "3 F103 3 3 4 10", "4 F104 4 5 3 12"}
+                    For r As Integer = 0 To 3
+                        Dim l = Ecran.Ligne(grille, r)
+                        Assert.Equal(attendu(r), String.Join(" ", {l(0), l(1), l(4), l(5), l(6), l(24)}))
+                    Next
+                    ' Only Classe 5: pilot 4 now wins race 3 and scores 3 (two pilots + 1) in race 2.
+                    Dim classes = fenetre.ListBox2
+                    classes.ClearSelected()
+                    classes.SelectedItem = "Classe 5"
+                    Assert.Equal(2, grille.RowCount)
+                    Assert.Equal("1 F103 1 1 2 4", String.Join(" ", Ecran.Ligne(grille, 0).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
+                    Assert.Equal("2 F104 2 3 1 6", String.Join(" ", Ecran.Ligne(grille, 1).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
+                    ' Only the Junior category: pilot 1 alone.
+                    Dim categories = fenetre.ListBox1
+                    classes.ClearSelected()
+                    classes.SelectedIndex = 0
+                    categories.ClearSelected()
+                    categories.SelectedItem = "Junior"
+                    Assert.Equal(1, grille.RowCount)
+                    Assert.Equal("F101", Ecran.Ligne(grille, 0)(1))
 
-                categories.ClearSelected()
-                categories.SelectedIndex = 0
-                MyProject.Forms.resultats.AjouterCetteCourseAuClassementDeLigueToolStripMenuItem.PerformClick()
+                    categories.ClearSelected()
+                    categories.SelectedIndex = 0
+                    fenetre.AjouterCetteCourseAuClassementDeLigueToolStripMenuItem.PerformClick()
+                    Assert.False(fenetre.Visible)
+                End Sub)
                 Assert.Equal("Brest", ligueLieuxCourses(0, 0))
                 Assert.Equal("3", ligueLieuxCourses(0, 2))
                 Dim ligue = MyProject.Forms.LiguePrincipal.DataGridView1
