@@ -531,6 +531,13 @@ Public Class LiguePrincipal
         MenuStrip1.ForeColor = Color.Black
     End Sub
 
+    ' Mono reads a typed score with the type of the value in the cell (Integer): a letter stops here
+    ' and never reaches the check below. Same message, and the cell keeps its value.
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        MsgBox(" Chiffres uniquement", MsgBoxStyle.Exclamation, "Classement de Ligue")
+        DataGridView1.CancelEdit()
+    End Sub
+
     Private Sub DataGridView1_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         If ModifEnCours = False Then Exit Sub
         If RadioButton2.Checked Then Exit Sub 'ne pas autoriser le traitement individuel si classement par équipe
@@ -547,13 +554,7 @@ Public Class LiguePrincipal
 
         Select Case resmsgBox
             Case vbNo
-
-                Cursor.Hide()
-                ClasserWCL("Ligue")
-                Application.DoEvents()
-                Cursor.Current = Cursors.Default
-                Cursor.Show()
-                Exit Sub
+                ' the ranking is drawn again below, as after a change
             Case vbYes
                 Select Case colonneSource
                     Case 2 To 4, 7 + NombreManchesWCL, 8 + NombreManchesWCL '     permet la modif colonnes prenom nom voile categori club 
@@ -589,11 +590,15 @@ Public Class LiguePrincipal
                 End Select
 
         End Select
-        Cursor.Hide()
-        ClasserWCL("Ligue")
-        Application.DoEvents()
-        Cursor.Current = Cursors.Default
-        Cursor.Show()
+        ' The grid is emptied and filled again once it has moved its current cell for the key that
+        ' ended the edit (Enter, Tab): Mono moves it after this handler.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          Cursor.Hide()
+                                          ClasserWCL("Ligue")
+                                          Application.DoEvents()
+                                          Cursor.Current = Cursors.Default
+                                          Cursor.Show()
+                                      End Sub))
     End Sub
 
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick

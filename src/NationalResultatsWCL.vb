@@ -28,6 +28,7 @@ Partial Public Class NationalResultatsWCL
             .Columns(0).Name = "Ville"
             .Columns(1).Name = "date"
             .Columns(2).Name = "Nb manches"
+            .Columns(2).ReadOnly = True    ' the towns and the dates are changed here, not the race count
 
             DataGridView2.AlternatingRowsDefaultCellStyle.BackColor = Color.Azure      'couleurs alternées pour alléger en couleur
             DataGridView2.ColumnHeadersDefaultCellStyle.BackColor = Color.Navy
@@ -369,6 +370,13 @@ Partial Public Class NationalResultatsWCL
         MenuStrip1.ForeColor = Color.Black
     End Sub
 
+    ' Mono reads a typed score with the type of the value in the cell (Integer): a letter stops here
+    ' and never reaches the check below. Same message, and the cell keeps its value.
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        MsgBox(" Chiffres uniquement", MsgBoxStyle.Exclamation, "Classement de Ligue")
+        DataGridView1.CancelEdit()
+    End Sub
+
     Private Sub DataGridView1_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         If ModifEnCours = False Then Exit Sub
         If RadioButton2.Checked Then Exit Sub 'ne pas autoriser le traitement individuel si classement par équipe
@@ -385,13 +393,7 @@ Partial Public Class NationalResultatsWCL
 
         Select Case resmsgBox
             Case vbNo
-
-                Cursor.Hide()
-                ClasserWCL("National")
-                Application.DoEvents()
-                Cursor.Current = Cursors.Default
-                Cursor.Show()
-                Exit Sub
+                ' the ranking is drawn again below, as after a change
             Case vbYes
                 Select Case colonneSource
                     Case 2 To 4, 7 + NombreManchesWCL, 8 + NombreManchesWCL '     permet la modif colonnes prenom nom voile categori club 
@@ -427,11 +429,15 @@ Partial Public Class NationalResultatsWCL
                 End Select
 
         End Select
-        Cursor.Hide()
-        ClasserWCL("National")
-        Application.DoEvents()
-        Cursor.Current = Cursors.Default
-        Cursor.Show()
+        ' The grid is emptied and filled again once it has moved its current cell for the key that
+        ' ended the edit (Enter, Tab): Mono moves it after this handler.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          Cursor.Hide()
+                                          ClasserWCL("National")
+                                          Application.DoEvents()
+                                          Cursor.Current = Cursors.Default
+                                          Cursor.Show()
+                                      End Sub))
     End Sub
 
 
@@ -448,11 +454,11 @@ Partial Public Class NationalResultatsWCL
     Private Sub DataGridView2_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
         If ModifEnCours = False Then Exit Sub
         Dim ligneSource As Integer = DataGridView2.CurrentCellAddress.Y
-        Dim colonneSource As Integer = 0
+        Dim colonneSource As Integer = DataGridView2.CurrentCellAddress.X
         beepbeep()
         Dim resmsgBox As System.Int32 = MsgBox(" Nouvelle valeur:  " + CStr(DataGridView2.CurrentCell.Value) + vbCr + vbCr + " confirmez-vous la modification ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "modification ")
         If resmsgBox = vbNo Then Exit Sub
-        ligueLieuxCourses(ligneSource, 0) = DataGridView2.CurrentCell.Value    'modifie avec la nouvelle valeur
+        ligueLieuxCourses(ligneSource, colonneSource) = DataGridView2.CurrentCell.Value    'modifie avec la nouvelle valeur
         
 
     End Sub

@@ -86,6 +86,15 @@ Public Module Ecran
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grille, {New MouseEventArgs(bouton, 1, x, ligne.Y + ligne.Height \ 2, 0)})
     End Sub
 
+    ''' <summary>Text typed into a grid's cell, then a key, through the grid's own key processing.</summary>
+    Public Sub Taper(grille As DataGridView, colonne As Integer, rang As Integer, texte As String, touche As Keys)
+        grille.CurrentCell = grille(colonne, rang)
+        grille.BeginEdit(True)
+        grille.EditingControl.Text = texte
+        GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grille, {touche})
+        Application.DoEvents()
+    End Sub
+
     Private Iterator Function Controles(parent As Control) As IEnumerable(Of Control)
         For Each c As Control In parent.Controls
             Yield c

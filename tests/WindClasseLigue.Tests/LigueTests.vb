@@ -185,6 +185,7 @@ Public Class LigueTests
     Private Shared Sub Saisir(colonne As Integer, rang As Integer, valeur As Object)
         Fenetre.DataGridView1.CurrentCell = Fenetre.DataGridView1(colonne, rang)
         Fenetre.DataGridView1.CurrentCell.Value = valeur
+        Application.DoEvents()
     End Sub
 
     <Fact>
@@ -192,8 +193,8 @@ Public Class LigueTests
         Importer()
         Ecran.Executer(
             Sub()
-                ' A penalty of 10 puts the first pilot behind the third.
-                Saisir(14, 0, "10")
+                ' A penalty of 10, typed and committed with Enter, puts the first pilot behind the third.
+                Ecran.Taper(Fenetre.DataGridView1, 14, 0, "10", Keys.Enter)
                 Assert.Equal("10", ligueInscrits(7, 0))
                 Assert.Equal({"F2", "F3", "F1"}, Classement().Take(3).Select(Function(l) l.Split(" "c)(1)).ToArray())
                 ' A better score for F5 in race 1: its worst two are now 5 and 5, total 24 - 1.
@@ -201,7 +202,7 @@ Public Class LigueTests
                 Assert.StartsWith("5 F5 24 1", Classement()(4))
                 ' Text is refused and the ranking is drawn again from the stored scores.
                 Ecran.Messages.Clear()
-                Saisir(7, 4, "x")
+                Ecran.Taper(Fenetre.DataGridView1, 7, 4, "x", Keys.Enter)
                 Assert.Contains(" Chiffres uniquement", Ecran.Messages)
                 Assert.StartsWith("5 F5 24 1 5", Classement()(4))
                 ' Place and total are not edited.

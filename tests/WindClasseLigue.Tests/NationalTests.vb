@@ -91,6 +91,7 @@ Public Class NationalTests
                 ' A penalty of 10 puts F1 third, in this window's grid.
                 ligue.DataGridView1.CurrentCell = ligue.DataGridView1(14, 0)
                 ligue.DataGridView1.CurrentCell.Value = "10"
+                Application.DoEvents()
                 Assert.Equal({"F2", "F3", "F1"}, Enumerable.Range(0, 3).Select(Function(r) Ecran.Ligne(ligue.DataGridView1, r)(2)).ToArray())
             End Sub)
     End Sub
@@ -138,6 +139,7 @@ Public Class NationalTests
                 ' A score typed into the grid, once confirmed, changes the total: 5 + 1 + 3 + 6.
                 Fenetre.DataGridView1.CurrentCell = Fenetre.DataGridView1(6, 1)
                 Fenetre.DataGridView1.CurrentCell.Value = "5"
+                Application.DoEvents()
                 Assert.Equal({"F8 3", "F9 15"}, Classement())
                 Ecran.Fichiers.Enqueue(htm)
                 Fenetre.VersHtmlToolStripMenuItem.PerformClick()
