@@ -72,7 +72,7 @@ Partial Class Dialogpersotouches
         '
         'NumericCourses
         '
-        Me.NumericCourses.Location = New System.Drawing.Point(200, 68)
+        Me.NumericCourses.Location = New System.Drawing.Point(300, 68)
         Me.NumericCourses.Name = "NumericCourses"
         Me.NumericCourses.Size = New System.Drawing.Size(60, 20)
         Me.NumericCourses.TabIndex = 5
@@ -89,7 +89,7 @@ Partial Class Dialogpersotouches
         '
         'NumericManches
         '
-        Me.NumericManches.Location = New System.Drawing.Point(260, 96)
+        Me.NumericManches.Location = New System.Drawing.Point(300, 96)
         Me.NumericManches.Name = "NumericManches"
         Me.NumericManches.Size = New System.Drawing.Size(60, 20)
         Me.NumericManches.TabIndex = 7
