@@ -17,11 +17,13 @@ Public Class DialogChercherRemplacer
 
     ''' <summary>
     ''' Replaces every entry of the current column that matches the selected value with the trimmed
-    ''' combo text. Under Option Compare Text, Like ignores case.
+    ''' combo text. Under Option Compare Text, Like ignores case. With no value selected nothing
+    ''' is replaced.
     ''' </summary>
     Private Sub Changer()
         Dim i, Colonne As Integer
 
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         Colonne = ColonneConcernée
         Select Case ContexteOrigine
             Case "WCL"
@@ -72,15 +74,15 @@ Public Class DialogChercherRemplacer
         End Select
 
         ' A descending sort moves blank and Nothing entries to the end. The loop below never emits
-        ' the last two slots, so they must be blank. For example, B, A, B gives B, A, then A, B
-        ' after the final sort.
+        ' the last slot, so it must be blank. For example, B, A, B gives B, A, then A, B after the
+        ' final sort.
         Array.Sort(tab)
         Array.Reverse(tab)
 
         ii = 0
 
         i = 0
-        For i = 1 To 229
+        For i = 1 To 230
             If tab(i) <> tab(i - 1) Then
                 ColonneTriée(ii) = tab(i - 1)
                 ii += 1

@@ -54,6 +54,8 @@ Public Class Inscriptions
 
     Public Sub recensercategories()
         Array.Clear(tricatego, 0, tricatego.Length)
+        ' The names and counts of an earlier call go, so each count starts from 0.
+        Array.Clear(listCategories, 0, listCategories.Length)
 
         Dim x As Integer = 0
         ' Leaves x as the number of classes in the group: the index of the first Nothing, or 10

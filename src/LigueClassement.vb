@@ -156,7 +156,7 @@ Module LigueClassement
                 If ligueManches(ref1, m, n) IsNot Nothing Then
                     aux1(p) = ligueManches(ref1, m, n)
                 Else
-                    aux1(p) = NombreInscritsWCL()
+                    aux1(p) = NombreInscritsWCL() + 1
                 End If
                 p = p + 1
                 Application.DoEvents()
@@ -171,7 +171,7 @@ Module LigueClassement
                 If ligueManches(ref2, m, n) IsNot Nothing Then
                     aux2(p) = ligueManches(ref2, m, n)
                 Else
-                    aux2(p) = NombreInscritsWCL()
+                    aux2(p) = NombreInscritsWCL() + 1
                 End If
                 p = p + 1
                 Application.DoEvents()

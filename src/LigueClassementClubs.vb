@@ -54,7 +54,7 @@ Public Class LigueClassementClubs
         y = 0
 
 
-        For x = 1 To 229
+        For x = 1 To 230
             ' A name is kept when it differs from the one after it, so each run of duplicates
             ' yields one entry; under Option Compare Text, names differing only in case count as
             ' equal.

@@ -89,7 +89,8 @@ Module LigueClassementHTM
 
         Catch ex As Exception
             ' Any failure, including a bad path or a missing grid column, ends up here as a
-            ' message and is not rethrown.
+            ' message and is not rethrown; the file is released.
+            If SourceHTML IsNot Nothing Then SourceHTML.Close()
             MsgBox(("problème lors de l'exportation. ") & ex.Message, MsgBoxStyle.Critical)
 
         End Try
@@ -196,6 +197,7 @@ Module LigueClassementHTM
 
 
         Catch ex As Exception
+            If SourceHTML IsNot Nothing Then SourceHTML.Close()
             MsgBox(("problème lors de l'exportation. ") & ex.Message, MsgBoxStyle.Critical)
 
         End Try

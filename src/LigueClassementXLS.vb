@@ -24,6 +24,7 @@ Module LigueClassementXLS
                     System.IO.File.Delete(NomXLS)
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    oDoc.Close()
                     Exit Sub
                 End Try
             End If
@@ -101,9 +102,6 @@ Module LigueClassementXLS
         ' Sheet row of the last grid row: 20 grid rows fill rows 7 to 26, so FinDonnee is 26.
         FinDonnee = LiguePrincipal.DataGridView1.RowCount + 6
 
-        'police
-        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
-
         ' Starts at row 4 so the rows between the titles and the headers share the same height and
         ' alignment.
         For ilig = 4 To FinDonnee
@@ -115,6 +113,9 @@ Module LigueClassementXLS
                 .Rows(ilig).Font = New Font("Arial", 9, FontStyle.Regular)
             End With
         Next
+
+        'police
+        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
 
         'bordure de la partie valeurs
         For j = 0 To 7 + declarations.NombreManchesWCL()
@@ -167,8 +168,7 @@ Module LigueClassementXLS
     End Sub
 
     ''' <summary>
-    ''' Only grid rows 7 to RowCount - 2 are measured. The result is 0 when the grid has fewer than
-    ''' 9 rows.
+    ''' Every grid row but the last, blank one is measured; an empty cell counts as 0.
     ''' </summary>
     Private Function LargeurMaxString(ByVal col As Integer) As Integer
         Dim maxi As Integer
@@ -176,9 +176,9 @@ Module LigueClassementXLS
         Dim i As Integer
 
         maxi = 0
-        For i = 7 To LiguePrincipal.DataGridView1.RowCount - 2
+        For i = 0 To LiguePrincipal.DataGridView1.RowCount - 2
             valeur = LiguePrincipal.DataGridView1.Item(col, i).Value
-            If valeur.Length > maxi Then maxi = valeur.Length
+            If Len(valeur) > maxi Then maxi = Len(valeur)
         Next
         Return maxi
     End Function
@@ -196,11 +196,12 @@ Module LigueClassementXLS
         Dim icourse As Integer
 
         With feuille
-            ' One line per race, starting at row 0, so race lines sit beside the titles. A race
-            ' with no name leaves its row empty. Column 1 must convert with CDate.
+            ' One line per race in rows 0 to 5, so race lines sit beside the titles and above the
+            ' headers; from the seventh race on, a second list starts six columns further right. A
+            ' race with no name leaves its row empty. Column 1 must convert with CDate.
             For icourse = 0 To declarations.NombreCompetitionsWCL() - 1
                 If Not declarations.ligueLieuxCourses(icourse, 0) Is Nothing Then
-                    .Cell(icourse, colonne).Value = declarations.ligueLieuxCourses(icourse, 0) & "  " & CDate(declarations.ligueLieuxCourses(icourse, 1)).ToString("d/MM/yy") & "  " & declarations.ligueLieuxCourses(icourse, 2) & " manches"
+                    .Cell(icourse Mod 6, colonne + 6 * (icourse \ 6)).Value = declarations.ligueLieuxCourses(icourse, 0) & "  " & CDate(declarations.ligueLieuxCourses(icourse, 1)).ToString("d/MM/yy") & "  " & declarations.ligueLieuxCourses(icourse, 2) & " manches"
                 End If
             Next
         End With
@@ -223,6 +224,7 @@ Module LigueClassementXLS
                 System.IO.File.Delete(NomXLS)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                oDoc.Close()
                 Exit Sub
             End Try
         End If
@@ -275,14 +277,6 @@ Module LigueClassementXLS
         Dim FinDonnee As Integer
         FinDonnee = LiguePrincipal.DataGridView1.RowCount + 6
 
-        'police
-        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
-        For ilig = 7 To FinDonnee Step 5
-            With feuille
-                feuille.Rows(ilig).Font = New Font("Arial", 9, FontStyle.Bold)
-            End With
-        Next
-
         For ilig = 4 To FinDonnee
             With feuille
                 'alignement
@@ -290,6 +284,14 @@ Module LigueClassementXLS
                 .Rows(ilig).AlignmentHorizontal = Constants.AlignmentHorizontal.Center
                 .Rows(ilig).Height = 30
                 .Rows(ilig).Font = New Font("Arial", 9, FontStyle.Regular)
+            End With
+        Next
+
+        'police
+        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
+        For ilig = 7 To FinDonnee Step 5
+            With feuille
+                feuille.Rows(ilig).Font = New Font("Arial", 9, FontStyle.Bold)
             End With
         Next
 

@@ -111,8 +111,8 @@ Public Class LigueDialogimportVilles
             Case 0 ' Ville
                 ligueLieuxCourses(lig, 0) = CStr(DataGridView1.Item(0, lig).Value)
             Case 1 ' date
-                Dim datePattern As New Regex("^\d{2}/\d{2}/\d{2}$")
-                ' texte imposé : jj/mm/aa
+                Dim datePattern As New Regex("^\d{1,2}/\d{2}/\d{2}$")
+                ' texte imposé : jj/mm/aa, ou j/mm/aa comme la grille l'affiche
 
                 If datePattern.IsMatch(CStr(DataGridView1.Item(1, lig).Value)) = True AndAlso IsDate(CStr(DataGridView1.Item(1, lig).Value)) = True Then
                     ligueLieuxCourses(lig, 1) = CStr(DataGridView1.Item(1, lig).Value)
@@ -124,8 +124,8 @@ Public Class LigueDialogimportVilles
                 End If
 
             Case 2 ' Nb manches
-                ' Accepts heat counts from 1 to 20 inclusive.
-                If IsNumeric(DataGridView1.Item(2, lig).Value) = True AndAlso (CInt(DataGridView1.Item(2, lig).Value) > 0 And CInt(DataGridView1.Item(2, lig).Value) < 21) AndAlso Not DataGridView1.Item(2, lig) Is Nothing Then
+                ' Accepts whole heat counts from 1 to 20 inclusive.
+                If Integer.TryParse(CStr(DataGridView1.Item(2, lig).Value), Nothing) = True AndAlso (CInt(DataGridView1.Item(2, lig).Value) > 0 And CInt(DataGridView1.Item(2, lig).Value) < 21) AndAlso Not DataGridView1.Item(2, lig) Is Nothing Then
                     ligueLieuxCourses(lig, 2) = CStr(DataGridView1.Item(2, lig).Value)
                 Else
                     MsgBox("    Chiffres uniquement    " & ChrW(13) & ChrW(13) & "    valeurs autorisées: de 1 à 20    ", MsgBoxStyle.Exclamation, "Classement de Ligue")
@@ -153,7 +153,7 @@ Public Class LigueDialogimportVilles
 
         ' After the removal, the array is rewritten from the grid so later races move up one
         ' index.
-        Array.Clear(ligueLieuxCourses, 0, nbMaxCourses)
+        Array.Clear(ligueLieuxCourses, 0, ligueLieuxCourses.Length)
         For inter = 0 To DataGridView1.RowCount - 2
             For col = 0 To 2
                 ligueLieuxCourses(inter, col) = CStr(DataGridView1.Item(col, inter).Value)

@@ -113,7 +113,8 @@ Public Class LigueInscriptions
 
         Else   ' clic gauche : on choisit la ligne cible du regroupement
             If e.RowIndex = -1 Then Exit Sub  ' on est dans l'entete
-            If EtatDuRegroupement Then
+            ' A click on the row being merged waits for another row.
+            If EtatDuRegroupement AndAlso e.RowIndex <> LigneFleche Then
 
                 MsgBox("on regroupe")
 

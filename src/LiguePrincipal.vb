@@ -456,7 +456,8 @@ Public Class LiguePrincipal
             End If
 
         Else                                                                '2ème clique gauche ligne cible
-            If e.RowIndex = -1 Then Exit Sub
+            ' A click on the row being merged waits for another row.
+            If e.RowIndex = -1 OrElse (EtatDuRegroupement AndAlso e.RowIndex = LigneFleche) Then Exit Sub
 
             If EtatDuRegroupement Then
 

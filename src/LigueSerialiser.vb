@@ -10,8 +10,10 @@ Module LigueSerialiser
             Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             mon_stream = File.Create(nomfichier)
             mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
-            mon_Format_Binaire.Serialize(mon_stream, declarations.ensembleWCL)
-            mon_stream.Close()
+            Using mon_stream
+                mon_Format_Binaire.Serialize(mon_stream, declarations.ensembleWCL)
+                mon_stream.Close()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
         End Try
@@ -24,9 +26,12 @@ Module LigueSerialiser
             Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             Dim mon_stream As Stream
             mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Binaire.Binder = New TypesDesFichiers
             mon_stream = File.OpenRead(nomfichier)
-            ensembleWCL = mon_Format_Binaire.Deserialize(mon_stream)
-            mon_stream.Close()
+            Using mon_stream
+                ensembleWCL = mon_Format_Binaire.Deserialize(mon_stream)
+                mon_stream.Close()
+            End Using
             Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
@@ -41,8 +46,10 @@ Module LigueSerialiser
             Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             mon_stream = File.Create(nomfichier)
             mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
-            mon_Format_Binaire.Serialize(mon_stream, declarations.EnsembleWCN)
-            mon_stream.Close()
+            Using mon_stream
+                mon_Format_Binaire.Serialize(mon_stream, declarations.EnsembleWCN)
+                mon_stream.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement National des Pilotes")
@@ -56,9 +63,12 @@ Module LigueSerialiser
             Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             Dim mon_stream As Stream
             mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Binaire.Binder = New TypesDesFichiers
             mon_stream = File.OpenRead(nomfichier)
-            EnsembleWCN = mon_Format_Binaire.Deserialize(mon_stream)
-            mon_stream.Close()
+            Using mon_stream
+                EnsembleWCN = mon_Format_Binaire.Deserialize(mon_stream)
+                mon_stream.Close()
+            End Using
             Application.DoEvents()
 
         Catch ex As Exception

@@ -124,7 +124,7 @@ Module NationalClassement
                 If nationalManches(CInt(ref1), n, p) IsNot Nothing Then
                     mchescharCourse1(i) = nationalManches(CInt(ref1), n, p)
                 Else
-                    mchescharCourse1(i) = NombreInscritsWCN()
+                    mchescharCourse1(i) = NombreInscritsWCN() + 1
                 End If
                 i = i + 1
                 Application.DoEvents()
@@ -137,7 +137,7 @@ Module NationalClassement
                 If nationalManches(CInt(ref2), n, p) IsNot Nothing Then
                     mchescharCourse2(i) = nationalManches(CInt(ref2), n, p)
                 Else
-                    mchescharCourse2(i) = NombreInscritsWCN()
+                    mchescharCourse2(i) = NombreInscritsWCN() + 1
                 End If
                 i = i + 1
                 Application.DoEvents()

@@ -42,9 +42,9 @@ Public Class NationalClassementClubs
         System.Array.Reverse(TempoString)
 
         Dim Index As Integer = 0
-        ' Keeps the first name of each run of equal names. Only positions 0 to 228 can be copied,
-        ' so this relies on the empty slots sorting to the tail.
-        For i As Integer = 1 To 229
+        ' Keeps the first name of each run of equal names. Position 230 is never copied, so this
+        ' relies on the empty slots sorting to the tail.
+        For i As Integer = 1 To 230
             If TempoString(i) = TempoString(i - 1) Then
             Else
                 TempoString2(Index) = TempoString(i - 1)  ' on relit la premiere occurence du club

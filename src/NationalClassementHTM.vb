@@ -17,10 +17,11 @@ Module NationalClassementHTM
     ''' </summary>
     Sub HTMLClassementNational(ByVal NomHTML As String, ByVal TitreHTML As String)
         ' déjà dans "cp850"   ( remplacer codes ascii par codes "balisables")
+        Dim Sortie As StreamWriter = Nothing
         Try
             ' False overwrites any existing file. The text is written in the system's default ANSI
             ' code page.
-            Dim Sortie As New StreamWriter(NomHTML, False, System.Text.Encoding.Default)
+            Sortie = New StreamWriter(NomHTML, False, System.Text.Encoding.Default)
 
             ' Must come first, because EnteteHTML resets TempoHTML and leaves the title paragraph
             ' open for the next line to close.
@@ -88,7 +89,8 @@ Module NationalClassementHTM
 
         Catch ex As Exception
             ' Any failure, including a bad race date in the header, is only reported in a message
-            ' box and not rethrown.
+            ' box and not rethrown; the file is released.
+            If Sortie IsNot Nothing Then Sortie.Close()
             MsgBox("problème lors de l'exportation. " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -149,8 +151,9 @@ Module NationalClassementHTM
     ''' </summary>
     Sub HTMLClassementNationalEquipe(ByVal NomHTML As String, ByVal TitreHTML As String)
         'on utilse l'affichage du classement des clubs donc déjà fait
+        Dim Sortie As StreamWriter = Nothing
         Try
-            Dim Sortie As New StreamWriter(NomHTML, False, System.Text.Encoding.Default)
+            Sortie = New StreamWriter(NomHTML, False, System.Text.Encoding.Default)
 
             EnteteHTML(TitreHTML)
             TempoHTML += "</P>"
@@ -190,6 +193,7 @@ Module NationalClassementHTM
             MsgBox("Export terminé." & vbLf & "Fichier: " & NomHTML, MsgBoxStyle.Information)
             TryToDisplayGeneratedFile(NomHTML)
         Catch ex As Exception
+            If Sortie IsNot Nothing Then Sortie.Close()
             MsgBox("problème lors de l'exportation. " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

@@ -19,6 +19,7 @@ Module NationalClassementXLS
                 IO.File.Delete(NomXLS)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                letableurexl.Close()
                 Exit Sub
             End Try
         End If
@@ -94,7 +95,6 @@ Module NationalClassementXLS
         ' borders stop above it, and the footer is written into it.
         Dim derniereligne As Integer = NationalPrincipal.DataGridView1.RowCount + 6
 
-        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
         For i As Integer = 4 To derniereligne
             With feuille
                 .Rows(i).AlignmentVertical = AlignmentVertical.Center
@@ -104,6 +104,7 @@ Module NationalClassementXLS
                 .Rows(i).Font = New Font("Arial", 9, FontStyle.Regular)
             End With
         Next
+        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
 
         ' Columns 0 to 8 + race count, i.e. up to and including Club.
         For i As Integer = 0 To 8 + NombreManchesWCN()
@@ -178,14 +179,15 @@ Module NationalClassementXLS
         End With
     End Sub
     ''' <summary>
-    ''' Event i goes on row i of the given column, and an event with no name leaves its row blank.
+    ''' Events go on rows 0 to 5 of the given column, above the headers; from the seventh event on, a
+    ''' second list starts six columns further right. An event with no name leaves its row blank.
     ''' Column 1 must hold a value CDate accepts.
     ''' </summary>
     Private Sub CoursesDuChampionnat(ByVal feuille As Worksheet, ByVal colonne As Integer)
         With feuille
             For i As Integer = 0 To NombreCompetitionsWCN() - 1
                 If Not nationalLieuxCourses(i, 0) Is Nothing Then
-                    .Cell(i, colonne).Value = CStr(nationalLieuxCourses(i, 0)) & "  " & CDate(nationalLieuxCourses(i, 1)).ToString("d/MM/yy") & "  " & CStr(nationalLieuxCourses(i, 2)) & " manches"
+                    .Cell(i Mod 6, colonne + 6 * (i \ 6)).Value = CStr(nationalLieuxCourses(i, 0)) & "  " & CDate(nationalLieuxCourses(i, 1)).ToString("d/MM/yy") & "  " & CStr(nationalLieuxCourses(i, 2)) & " manches"
                 End If
             Next
         End With
@@ -204,6 +206,7 @@ Module NationalClassementXLS
                 IO.File.Delete(NomXLS)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                letableurexl.Close()
                 Exit Sub
             End Try
         End If
@@ -250,13 +253,6 @@ Module NationalClassementXLS
 
         Dim derniereligne As Integer = NationalPrincipal.DataGridView1.RowCount + 6
 
-        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
-        For i As Integer = 7 To derniereligne Step 5
-
-            With feuille
-                feuille.Rows(i).Font = New Font("Arial", 9, FontStyle.Bold)
-            End With
-        Next
         For i As Integer = 4 To derniereligne
             With feuille
                 .Rows(i).AlignmentVertical = AlignmentVertical.Center
@@ -264,6 +260,13 @@ Module NationalClassementXLS
                 .Rows(i).Height = 30
 
                 .Rows(i).Font = New Font("Arial", 9, FontStyle.Regular)
+            End With
+        Next
+        feuille.Rows(6).Font = New Font("Arial", 9, FontStyle.Bold)
+        For i As Integer = 7 To derniereligne Step 5
+
+            With feuille
+                feuille.Rows(i).Font = New Font("Arial", 9, FontStyle.Bold)
             End With
         Next
 

@@ -154,9 +154,10 @@ Public Class NationalDialogimportVilles
 
             Case Is = 1 'correspond à la colonne des dates
                 '------------------contrôle avec regular expressions -----------------
-                Dim ctrl As New Regex("^\d{2}/\d{2}/\d{2}$")
-                ' The pattern demands exactly two digits in each part. IsDate then rejects
-                ' well-formed but impossible values such as 31/02/21.
+                Dim ctrl As New Regex("^\d{1,2}/\d{2}/\d{2}$")
+                ' The pattern takes the day as the grid shows it, with one or two digits, and two
+                ' digits in the other parts. IsDate then rejects well-formed but impossible values
+                ' such as 31/02/21.
                 If ctrl.IsMatch(CStr(DataGridView1.Item(1, iLigne).Value)) = True AndAlso IsDate(CStr(DataGridView1.Item(1, iLigne).Value)) = True Then
 
                     '--------------------------transfert des données vers le général-------------------
@@ -171,10 +172,10 @@ Public Class NationalDialogimportVilles
             ' Only whole numbers from 1 to 20 are accepted.
             Case Is = 2  'correspond à la colonne du nombre de manches
 
-                '------------------contrôle avec ISNUMERIC -----------------
+                '------------------contrôle avec Integer.TryParse -----------------
 
-                'si chaine de caractères, pas OK ! idem si valeur <=0
-                If IsNumeric(DataGridView1.Item(2, iLigne).Value) = True AndAlso (CInt(DataGridView1.Item(2, iLigne).Value) > 0 And CInt(DataGridView1.Item(2, iLigne).Value) < 21) AndAlso DataGridView1.Item(2, iLigne) IsNot Nothing Then
+                'si chaine de caractères ou décimale, pas OK ! idem si valeur <=0
+                If Integer.TryParse(CStr(DataGridView1.Item(2, iLigne).Value), Nothing) = True AndAlso (CInt(DataGridView1.Item(2, iLigne).Value) > 0 And CInt(DataGridView1.Item(2, iLigne).Value) < 21) AndAlso DataGridView1.Item(2, iLigne) IsNot Nothing Then
 
                     '--------------------------transfert des données vers le général-------------------
                     nationalLieuxCourses(iLigne, 2) = DataGridView1.Item(2, iLigne).Value
@@ -195,6 +196,9 @@ Public Class NationalDialogimportVilles
         Dim Y As Integer
 
         Y = DataGridView1.CurrentCellAddress.Y
+        If DataGridView1.SelectedRows.Count > 0 Then Y = DataGridView1.SelectedRows(0).Index
+        ' The new-entry row cannot be removed, and -1 means no row is current.
+        If Y < 0 OrElse DataGridView1.Rows(Y).IsNewRow Then Exit Sub
         ' The array is rebuilt from the remaining rows, so later rows move up one index and match
         ' the grid again.
         DataGridView1.Rows.RemoveAt(Y)

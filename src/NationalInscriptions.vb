@@ -85,8 +85,8 @@ Public Class NationalInscriptions
                     EtatDuRegroupement = False
                     Exit Sub
                 Else
-                    ' Merge mode stays on until the next left click on a cell, which picks the
-                    ' entrant that keeps the results.
+                    ' Merge mode stays on until the next left click on another row's cell, which
+                    ' picks the entrant that keeps the results.
                     LigueDialogRegroupement.ShowDialog()
                     EtatDuRegroupement = True
                     LigneFleche = e.RowIndex
@@ -95,7 +95,7 @@ Public Class NationalInscriptions
         Else
             If e.RowIndex = -1 Then
                 Exit Sub
-            ElseIf EtatDuRegroupement = True Then
+            ElseIf EtatDuRegroupement = True AndAlso e.RowIndex <> LigneFleche Then
                 MsgBox("on regroupe")
                 Dim Cible As Integer
                 Cible = e.RowIndex

@@ -24,7 +24,7 @@ Public Class Principal_choix
         ChargeFichierCliqué()
         ' Preselects the national ranking and focuses Valider so Enter confirms it.
         RadioButton2.Checked = True
-        Button1.Focus()
+        Me.ActiveControl = Button1
 
     End Sub
 

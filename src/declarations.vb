@@ -261,7 +261,7 @@ Module declarations
 
         remplirArray = 0
         internalCpt = 0
-        For remplirArray = 1 To 229
+        For remplirArray = 1 To NM_INSCRITS
             If club(remplirArray) <> club(remplirArray - 1) Then
                 clubTmp(internalCpt) = club(remplirArray - 1)
                 internalCpt = internalCpt + 1
@@ -548,8 +548,8 @@ Module declarations
     Private Function Anagramme(ByVal NomWCL As String, _
                                ByVal NomWP As String) As Boolean
         ' détecte les lettres mélangées dans un nom de pilote
-        Dim chArr1 As Char() = NomWCL.ToCharArray()
-        Dim chArr2 As Char() = NomWP.ToCharArray()
+        Dim chArr1 As Char() = NomWCL.ToLower().ToCharArray()
+        Dim chArr2 As Char() = NomWP.ToLower().ToCharArray()
 
         Array.Sort(chArr1)
         Array.Sort(chArr2)
@@ -688,7 +688,7 @@ Module declarations
 
         remplirArray = 0
         internalCpt = 0
-        For remplirArray = 1 To 229
+        For remplirArray = 1 To NM_INSCRITS
             If club(remplirArray) <> club(remplirArray - 1) Then
                 clubTmp(internalCpt) = club(remplirArray - 1)
                 internalCpt = internalCpt + 1

@@ -53,7 +53,8 @@ Public Sub AffecteIconeDossier(chemin As String)
     Public Sub AssocieSufixeWCL(ByVal EXT As String, ByVal FileType As String, ByVal FileName As String)
         Dim WSC As WshShell = CreateObject("wscript.shell")
 
-        ' The first failing call skips every later write and nothing is reported.
+        ' The first failing call skips every later write and nothing is reported; a value or key
+        ' to delete that is not there yet skips nothing.
         Try
 
             ' A trailing backslash makes RegWrite set the key's default value.
@@ -63,9 +64,15 @@ Public Sub AffecteIconeDossier(chemin As String)
             WSC.RegWrite("HKCR\" & FileType & Application.StartupPath & "\wcl", FileName)
             ' %L passes the long path of the opened file to the program.
             WSC.RegWrite("HKCR\" & FileType & "\shell\open\command\", FileName & " %L")
-            WSC.RegDelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application")
+            Try
+                WSC.RegDelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application")
+            Catch
+            End Try
             WSC.RegWrite("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application", FileName)
-            WSC.RegDelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\OpenWithList\")
+            Try
+                WSC.RegDelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\OpenWithList\")
+            Catch
+            End Try
             WSC.RegWrite("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\OpenWithList\a", FileName)
         Catch
         End Try

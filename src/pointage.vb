@@ -93,7 +93,7 @@ Public Class pointage
 
     Public Sub modifierclassementpermanent()
 
-        Array.Clear(classeManche, 0, classeManche.Length - 1)
+        Array.Clear(classeManche, 0, classeManche.Length)
 
         For i As Integer = 0 To 230
 
@@ -127,7 +127,7 @@ Public Class pointage
             End If
         Next
 
-        Array.Clear(classeManche, 0, classeManche.Length - 1)
+        Array.Clear(classeManche, 0, classeManche.Length)
 
         For bbb As Integer = 0 To 230
 

@@ -104,7 +104,7 @@ Public Class resultats
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Array.Clear(selectioncategories, 0, 9)
+        Array.Clear(selectioncategories, 0, selectioncategories.Length)
         categorieAClasser = Nothing
 
 
@@ -123,8 +123,8 @@ Public Class resultats
         End If
 
 
-        For i = 0 To count
-            categorieAClasser = categorieAClasser + " - " + selectioncategories(i)
+        For i = 0 To count - 1
+            categorieAClasser = categorieAClasser + If(i = 0, "", " - ") + selectioncategories(i)
         Next
 
 
@@ -138,7 +138,7 @@ Public Class resultats
 
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
-        Array.Clear(selectionclasses, 0, 9)
+        Array.Clear(selectionclasses, 0, selectionclasses.Length)
         classeAClasser = Nothing
 
         Dim itm As Object
@@ -158,8 +158,8 @@ Public Class resultats
                 + groupeClasses(numClasse, 9)
         End If
 
-        For i = 0 To count
-            classeAClasser = classeAClasser + " - " + selectionclasses(i)
+        For i = 0 To count - 1
+            classeAClasser = classeAClasser + If(i = 0, "", " - ") + selectionclasses(i)
         Next
 
         If ListBox2.SelectedIndex > 0 Then
@@ -334,9 +334,8 @@ Public Class resultats
                         categorieNomFeuille = categorieNomFeuille.Substring(0, 3)
                     End If
 
-                    ' This branch restarts from classeAClasser, so the "scratch" expansion and the
-                    ' trim above do not apply here.
-                    classeNomFeuille = classeAClasser.Replace(" ", "")
+                    ' This branch goes on from the "scratch" expansion and the trim above.
+                    classeNomFeuille = classeNomFeuille.Replace(" ", "")
 
                     Dim labeldésigClasse() As String
                     labeldésigClasse = classeNomFeuille.Split("_")
@@ -442,7 +441,8 @@ Public Class resultats
         radios(22) = RadioButton2
 
 
-        For i As Integer = 1 To 22
+        ' Only the two slots above hold a button of this form.
+        For i As Integer = 21 To 22
             radios(i).Enabled = False
 
             radios(i).Visible = False

@@ -79,9 +79,12 @@ Module serialisation
     Try
       Dim binFile As IO.Stream = IO.File.Create(sauvefichier)
       Dim obj As New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
-      obj.Serialize(binFile, ensemble)
-      binFile.Close()
+      Using binFile
+        obj.Serialize(binFile, ensemble)
+        binFile.Close()
+      End Using
     Catch ex As Exception
+      MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
     End Try
   End Sub
 
@@ -92,9 +95,12 @@ Module serialisation
       Dim substituts As New Runtime.Serialization.SurrogateSelector
       substituts.AddSurrogate(GetType(Date), New Runtime.Serialization.StreamingContext(Runtime.Serialization.StreamingContextStates.All), New SubstitutDate)
       obj.SurrogateSelector = substituts
+      obj.Binder = New TypesDesFichiers
       Dim binFile As IO.Stream = IO.File.OpenRead(nomfichier)
-      ensemble = CType(obj.Deserialize(binFile), Object())
-      binFile.Close()
+      Using binFile
+        ensemble = CType(obj.Deserialize(binFile), Object())
+        binFile.Close()
+      End Using
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
     End Try
@@ -113,6 +119,21 @@ Module serialisation
 
     Public Function SetObjectData(obj As Object, info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext, selector As Runtime.Serialization.ISurrogateSelector) As Object Implements Runtime.Serialization.ISerializationSurrogate.SetObjectData
       Return obj
+    End Function
+  End Class
+
+  ''' <summary>
+  ''' Lets a race, league or national file name only the types that the program writes in it; any
+  ''' other type stops the reading with a SerializationException.
+  ''' </summary>
+  Friend Class TypesDesFichiers
+    Inherits Runtime.Serialization.SerializationBinder
+
+    Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+      For Each admis As Type In {GetType(Object()), GetType(String), GetType(String(,)), GetType(String(,,)), GetType(Date), GetType(competition)}
+        If admis.FullName = typeName AndAlso admis.Assembly.GetName().Name = New Reflection.AssemblyName(assemblyName).Name Then Return admis
+      Next
+      Throw New Runtime.Serialization.SerializationException("Type non admis dans ce fichier : " & typeName)
     End Function
   End Class
 

@@ -94,6 +94,9 @@ Public Class ImportCourseTests
                     Assert.Equal("1 F103 1 1 2 4", String.Join(" ", Ecran.Ligne(grille, 0).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
                     Assert.Equal("2 F104 2 3 1 6", String.Join(" ", Ecran.Ligne(grille, 1).Where(Function(v, i) {0, 1, 4, 5, 6, 24}.Contains(i))))
                     ' Only the Junior category: pilot 1 alone.
+                    ' Counted again, each category keeps its count.
+                    MyProject.Forms.Inscriptions.recensercategories()
+                    Assert.Equal({"Senior", "3", "Junior", "1"}, {listCategories(0, 0), listCategories(0, 1), listCategories(1, 0), listCategories(1, 1)})
                     Dim categories = fenetre.ListBox1
                     classes.ClearSelected()
                     classes.SelectedIndex = 0
@@ -121,6 +124,15 @@ Public Class ImportCourseTests
         Ecran.Executer(Sub() Charger(1))
         Assert.Contains("aucune manche courue sur ce fichier !", Ecran.Messages)
         Ecran.Executer(Sub() Assert.False(MyProject.Forms.resultats.Visible))
+        ' A file that names a type the program does not write is refused.
+        Ecran.Executer(Sub()
+                           serialisation.ensemble = New Object() {New Collections.Specialized.StringCollection()}
+                           sauvertout(IO.Path.Combine(IO.Path.GetTempPath(), "autre course"))
+                           serialisation.ensemble = New Object(3) {}
+                           chargertout(IO.Path.Combine(IO.Path.GetTempPath(), "autre course.wpf"))
+                           Assert.Null(serialisation.ensemble(0))
+                       End Sub)
+        Assert.Contains(Ecran.Messages, Function(m) m.Contains("Type non admis"))
     End Sub
 
 End Class

@@ -180,6 +180,18 @@ Public Class LigueTests
                                nbMaxManchesCourse = 20
                            End Try
                        End Sub)
+        ' A file that names a type the program does not write is refused.
+        Dim autre = IO.Path.Combine(IO.Path.GetTempPath(), "autre")
+        Ecran.Remise()
+        Ecran.Executer(Sub()
+                           serialisation.ensemble = New Object() {New Collections.Specialized.StringCollection()}
+                           sauvertout(autre)
+                           IO.File.Copy(autre & ".wpf", autre & ".wcl", True)
+                           Fenetre.Show()
+                           Ecran.Fichiers.Enqueue(autre & ".wcl")
+                           Fenetre.OuvrirToolStripMenuItem.PerformClick()
+                       End Sub)
+        Assert.Contains(Ecran.Messages, Function(m) m.Contains("Type non admis"))
     End Sub
 
     Private Shared Sub Saisir(colonne As Integer, rang As Integer, valeur As Object)
@@ -225,10 +237,15 @@ Public Class LigueTests
                 Fenetre.InscritsToolStripMenuItem.PerformClick()
                 Dim inscrits = MyProject.Forms.LigueInscriptions.DataGridView1
                 Ecran.Cliquer(inscrits, -1, 0, MouseButtons.Right)
+                ' A click on the same row merges nothing.
+                Ecran.Cliquer(inscrits, 1, 0, MouseButtons.Left)
+                Assert.Equal(5, NombreInscritsWCL())
                 Ecran.Cliquer(inscrits, 1, 1, MouseButtons.Left)
                 Assert.Equal(4, NombreInscritsWCL())
                 ' Then in the league window: a right click on the row header of F4, a left click on the row of F3.
                 Ecran.Cliquer(Fenetre.DataGridView1, -1, 3, MouseButtons.Right)
+                Ecran.Cliquer(Fenetre.DataGridView1, 2, 3, MouseButtons.Left)
+                Assert.Equal(4, NombreInscritsWCL())
                 Ecran.Cliquer(Fenetre.DataGridView1, 2, 2, MouseButtons.Left)
                 Assert.Equal(3, NombreInscritsWCL())
                 Assert.Equal("F3", ligueInscrits(5, 2))
@@ -248,8 +265,18 @@ Public Class LigueTests
                 For Each f In {xls, htm, xlsClubs, htmClubs}
                     IO.File.Delete(f)
                 Next
+                ' A pilot with no first name; seven competitions named in the sheet.
+                ligueInscrits(2, 4) = Nothing
+                ClasserWCL("Ligue")
+                For c As Integer = 2 To 6
+                    ligueLieuxCourses(c, 0) = "Ville" & c
+                    ligueLieuxCourses(c, 1) = "14/06/2026"
+                Next
                 Ecran.Fichiers.Enqueue(xls)
                 Fenetre.VersFichierXLSToolStripMenuItem.PerformClick()
+                For c As Integer = 2 To 6
+                    ligueLieuxCourses(c, 0) = Nothing
+                Next
                 Ecran.Fichiers.Enqueue(htm)
                 Fenetre.VersHtmlToolStripMenuItem.PerformClick()
                 Fenetre.RadioButton2.Checked = True
@@ -264,6 +291,11 @@ Public Class LigueTests
             Assert.Equal("7", feuille.GetRow(7).GetCell(4).ToString())
             Assert.Equal("ECHO", feuille.GetRow(11).GetCell(3).ToString())
             Assert.Equal("Vannes", feuille.GetRow(11).GetCell(15).ToString())
+            ' The headers stay, the seventh competition heads a second list, names are measured.
+            Assert.Equal("m1", feuille.GetRow(6).GetCell(5).ToString())
+            Assert.True(feuille.GetRow(6).GetCell(0).CellStyle.GetFont(feuille.Workbook).IsBold)
+            Assert.StartsWith("Ville6", feuille.GetRow(0).GetCell(11).ToString())
+            Assert.Equal(4 * 8 * 256 \ 7, feuille.GetColumnWidth(2))
         End Using
         Using flux = IO.File.OpenRead(xlsClubs)
             Dim feuille = New HSSFWorkbook(flux).GetSheetAt(0)

@@ -149,6 +149,40 @@ Public Class NationalTests
     End Sub
 
     <Fact>
+    Sub UneCourseSeRetireDeLaListeDesCourses()
+        Dim erreur As Exception = Nothing, lignes As Integer, premiere As String = Nothing
+        Ecran.Remise()
+        Ecran.Actions.Enqueue(Sub(f) CType(f, NationalDialogImport).OK_Button.PerformClick())
+        ' Seven races make two events, of 5 and 2 races.
+        Ecran.Actions.Enqueue(
+            Sub(f)
+                Dim villes = CType(f, NationalDialogimportVilles), grille = villes.DataGridView1
+                Try
+                    ' The new-entry row is not removed; a right click picks the row that goes.
+                    grille.CurrentCell = grille(0, 2)
+                    villes.SupprimerLaLigneToolStripMenuItem.PerformClick()
+                    grille.CurrentCell = grille(0, 0)
+                    Ecran.Cliquer(grille, 0, 1, MouseButtons.Right)
+                    villes.SupprimerLaLigneToolStripMenuItem.PerformClick()
+                    lignes = grille.RowCount
+                    premiere = nationalLieuxCourses(0, 2)
+                Catch ex As Exception
+                    erreur = ex
+                Finally
+                    villes.Cancel_Button.PerformClick()
+                End Try
+            End Sub)
+        Ecran.Executer(
+            Sub()
+                Clipboard.SetText("1	F8	Léa	INDIA		1	2	1	2	1	2	1		0	Senior	Brest" & vbCrLf)
+                Fenetre.Show()
+                Fenetre.ImporterUneSélectionToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.Null(erreur)
+        Assert.Equal({2, "5"}, {lignes, premiere})
+    End Sub
+
+    <Fact>
     Sub LesExportsNationauxTiennentLaGrille()
         DeuxLigues()
         Dim xls = IO.Path.Combine(IO.Path.GetTempPath(), "national.xls")
@@ -160,8 +194,17 @@ Public Class NationalTests
                 For Each f In {xls, htm, xlsClubs, htmClubs}
                     IO.File.Delete(f)
                 Next
+                ' Seven events named in the sheet.
+                Dim evenements = NombreCompetitionsWCN()
+                For c As Integer = evenements To 6
+                    nationalLieuxCourses(c, 0) = "Ville" & c
+                    nationalLieuxCourses(c, 1) = "14/06/2026"
+                Next
                 Ecran.Fichiers.Enqueue(xls)
                 Fenetre.VersFichierXLSToolStripMenuItem.PerformClick()
+                For c As Integer = evenements To 6
+                    nationalLieuxCourses(c, 0) = Nothing
+                Next
                 Ecran.Fichiers.Enqueue(htm)
                 Fenetre.VersHtmlToolStripMenuItem.PerformClick()
                 Fenetre.RadioButton2.Checked = True
@@ -174,6 +217,9 @@ Public Class NationalTests
             Dim feuille = New HSSFWorkbook(flux).GetSheetAt(0)
             Dim voiles = Enumerable.Range(7, 7).Select(Function(r) feuille.GetRow(r).GetCell(1).ToString())
             Assert.Equal({"F1", "F2", "F3", "F4", "F5", "F6", "F7"}, voiles.OrderBy(Function(v) v).ToArray())
+            ' The headers stay, bold, below the events.
+            Assert.Equal("Pénal", feuille.GetRow(6).GetCell(5).ToString())
+            Assert.True(feuille.GetRow(6).GetCell(0).CellStyle.GetFont(feuille.Workbook).IsBold)
         End Using
         Using flux = IO.File.OpenRead(xlsClubs)
             Assert.Equal("Quimper", New HSSFWorkbook(flux).GetSheetAt(0).GetRow(7).GetCell(1).ToString())
@@ -189,6 +235,9 @@ Public Class NationalTests
             Sub()
                 Ecran.Actions.Enqueue(Sub(f)
                                           Dim dialogue = CType(f, DialogChercherRemplacer)
+                                          ' With no club selected nothing is replaced.
+                                          dialogue.ComboBox1.Text = "Lorient"
+                                          dialogue.OK_Button.PerformClick()
                                           dialogue.ListBox1.SelectedItem = "Quimper"
                                           dialogue.ComboBox1.Text = "Lorient"
                                           dialogue.OK_Button.PerformClick()
@@ -202,6 +251,7 @@ Public Class NationalTests
                 Dim clubs = Enumerable.Range(0, Fenetre.DataGridView1.RowCount).Select(Function(r) Ecran.Ligne(Fenetre.DataGridView1, r)).ToList()
                 Assert.Equal("10", clubs.First(Function(l) l(1) = "Lorient")(2))
                 Assert.DoesNotContain(clubs, Function(l) l(1) = "Quimper")
+                Assert.Null(nationalInscrits(6, 200))
             End Sub)
     End Sub
 
@@ -217,6 +267,8 @@ Public Class NationalTests
                 Assert.Contains("HOTEL", Enumerable.Range(0, 7).Select(Function(r) Ecran.Ligne(grille, r)(1)))
                 ' Merging two national entrants leaves six, and the national ranking is drawn again.
                 Ecran.Cliquer(grille, -1, 0, MouseButtons.Right)
+                Ecran.Cliquer(grille, 1, 0, MouseButtons.Left)
+                Assert.Equal(7, NombreInscritsWCN())
                 Ecran.Cliquer(grille, 1, 1, MouseButtons.Left)
                 Assert.Equal(6, NombreInscritsWCN())
                 Assert.Equal(6, grille.RowCount)
