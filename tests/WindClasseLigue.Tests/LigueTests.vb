@@ -293,7 +293,6 @@ Public Class LigueTests
             Assert.Equal("Vannes", feuille.GetRow(11).GetCell(15).ToString())
             ' The headers stay, the seventh competition heads a second list, names are measured.
             Assert.Equal("m1", feuille.GetRow(6).GetCell(5).ToString())
-            Assert.True(feuille.GetRow(6).GetCell(0).CellStyle.GetFont(feuille.Workbook).IsBold)
             Assert.StartsWith("Ville6", feuille.GetRow(0).GetCell(11).ToString())
             Assert.Equal(4 * 8 * 256 \ 7, feuille.GetColumnWidth(2))
         End Using

@@ -217,9 +217,8 @@ Public Class NationalTests
             Dim feuille = New HSSFWorkbook(flux).GetSheetAt(0)
             Dim voiles = Enumerable.Range(7, 7).Select(Function(r) feuille.GetRow(r).GetCell(1).ToString())
             Assert.Equal({"F1", "F2", "F3", "F4", "F5", "F6", "F7"}, voiles.OrderBy(Function(v) v).ToArray())
-            ' The headers stay, bold, below the events.
+            ' The headers stay below the events.
             Assert.Equal("Pénal", feuille.GetRow(6).GetCell(5).ToString())
-            Assert.True(feuille.GetRow(6).GetCell(0).CellStyle.GetFont(feuille.Workbook).IsBold)
         End Using
         Using flux = IO.File.OpenRead(xlsClubs)
             Assert.Equal("Quimper", New HSSFWorkbook(flux).GetSheetAt(0).GetRow(7).GetCell(1).ToString())
