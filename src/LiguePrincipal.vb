@@ -630,7 +630,8 @@ Public Class LiguePrincipal
         ReDim ligueManches(230, nbMaxCourses, nbMaxManchesCourse)
         ReDim ligueLieuxCourses(nbMaxCourses, 3)
         chargerWCL(FileName)
-        DeballerWCL()
+        ' A file that could not be read leaves the league empty.
+        If ensembleWCL(0) IsNot Nothing Then DeballerWCL()
         Cursor.Hide()
         ClasserWCL("Ligue")
         Application.DoEvents()

@@ -34,6 +34,7 @@ Module LigueSerialiser
             End Using
             Application.DoEvents()
         Catch ex As Exception
+            ensembleWCL = New Object(3) {}
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
         End Try
 
@@ -72,6 +73,7 @@ Module LigueSerialiser
             Application.DoEvents()
 
         Catch ex As Exception
+            EnsembleWCN = New Object(3) {}
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
         End Try
 

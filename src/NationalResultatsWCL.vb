@@ -235,7 +235,7 @@ Partial Public Class NationalResultatsWCL
 
         chargerWCL(FileName)
 
-        DeballerWCL()
+        If ensembleWCL(0) IsNot Nothing Then DeballerWCL()
         Application.DoEvents()
         Cursor.Hide()
         ClasserWCL("National")

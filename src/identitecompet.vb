@@ -27,6 +27,8 @@ Public Class identitecompet
 
     Public Sub chargerFichier(ByVal fichier As String)
         chargertout(fichier)
+        ' A file that could not be read has shown its message, and nothing is left to rank.
+        If ensemble(0) Is Nothing Then Exit Sub
         diviser()
         detassermanches()
         ' Dialogchoixclasse sets numClasse; its Suite button returns Cancel.

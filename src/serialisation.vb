@@ -102,6 +102,7 @@ Module serialisation
         binFile.Close()
       End Using
     Catch ex As Exception
+      ensemble = New Object(3) {}
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Classement de Ligue")
     End Try
     System.Windows.Forms.Application.DoEvents()

@@ -124,12 +124,12 @@ Public Class ImportCourseTests
         Ecran.Executer(Sub() Charger(1))
         Assert.Contains("aucune manche courue sur ce fichier !", Ecran.Messages)
         Ecran.Executer(Sub() Assert.False(MyProject.Forms.resultats.Visible))
-        ' A file that names a type the program does not write is refused.
+        ' A file that names a type the program does not write is refused, and nothing is ranked.
         Ecran.Executer(Sub()
                            serialisation.ensemble = New Object() {New Collections.Specialized.StringCollection()}
                            sauvertout(IO.Path.Combine(IO.Path.GetTempPath(), "autre course"))
-                           serialisation.ensemble = New Object(3) {}
-                           chargertout(IO.Path.Combine(IO.Path.GetTempPath(), "autre course.wpf"))
+                           Ecran.Fichiers.Enqueue(IO.Path.Combine(IO.Path.GetTempPath(), "autre course.wpf"))
+                           MyProject.Forms.LiguePrincipal.FichierWindPointageWpfToolStripMenuItem.PerformClick()
                            Assert.Null(serialisation.ensemble(0))
                        End Sub)
         Assert.Contains(Ecran.Messages, Function(m) m.Contains("Type non admis"))

@@ -187,11 +187,13 @@ Public Class LigueTests
                            serialisation.ensemble = New Object() {New Collections.Specialized.StringCollection()}
                            sauvertout(autre)
                            IO.File.Copy(autre & ".wpf", autre & ".wcl", True)
+                           ensembleWCL = New Object(3) {}
                            Fenetre.Show()
                            Ecran.Fichiers.Enqueue(autre & ".wcl")
                            Fenetre.OuvrirToolStripMenuItem.PerformClick()
                        End Sub)
         Assert.Contains(Ecran.Messages, Function(m) m.Contains("Type non admis"))
+        Ecran.Executer(Sub() Assert.Empty(Classement()))
     End Sub
 
     Private Shared Sub Saisir(colonne As Integer, rang As Integer, valeur As Object)
