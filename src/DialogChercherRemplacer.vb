@@ -52,8 +52,8 @@ Public Class DialogChercherRemplacer
     ''' context for Changer.
     ''' </summary>
     Public Sub RemplirListe(index As Integer, origine As String)
-        Dim tab(230) As String
-        Dim ColonneTriée(230) As String
+        Dim tab(NM_INSCRITS) As String
+        Dim ColonneTriée(NM_INSCRITS) As String
         Dim i, ii As Integer
         Dim NbVraimentDifferentsDe0 As Integer
         ColonneConcernée = index
@@ -63,12 +63,12 @@ Public Class DialogChercherRemplacer
         Select Case origine
             Case "WCL"
                 ContexteOrigine = "WCL"
-                For i = 0 To 230
+                For i = 0 To NM_INSCRITS
                     tab(i) = ligueInscrits(index, i)
                 Next
             Case "WCN"
                 ContexteOrigine = "WCN"
-                For i = 0 To 230
+                For i = 0 To NM_INSCRITS
                     tab(i) = nationalInscrits(index, i)
                 Next
         End Select
@@ -82,7 +82,7 @@ Public Class DialogChercherRemplacer
         ii = 0
 
         i = 0
-        For i = 1 To 230
+        For i = 1 To NM_INSCRITS
             If tab(i) <> tab(i - 1) Then
                 ColonneTriée(ii) = tab(i - 1)
                 ii += 1

@@ -13,7 +13,7 @@ Public Class Inscriptions
         Dim i As Integer
         nombreClasses = 0
 
-        For i = 0 To 230
+        For i = 0 To NM_INSCRITS
             triClasses(i) = inscrits(3, i)
         Next
 
@@ -25,7 +25,7 @@ Public Class Inscriptions
         Dim m As Integer = 0
         Dim p As Integer
         listClasses(0, 0) = triClasses(0)
-        For p = 1 To 230
+        For p = 1 To NM_INSCRITS
 
             ' Under Option Compare Text this test ignores case, so names that differ only by case
             ' merge into one entry.
@@ -36,7 +36,7 @@ Public Class Inscriptions
 
         Next
 
-        For i = 0 To 230
+        For i = 0 To NM_INSCRITS
             ' Counting stops at the first empty row, which is where the group of blank
             ' registrations lands.
             If listClasses(i, 0) Like Nothing Then
@@ -49,7 +49,7 @@ Public Class Inscriptions
 
 #End Region
 
-    Public tricatego(230) As String
+    Public tricatego(NM_INSCRITS) As String
     Public categorieaafficher As String
 
     Public Sub recensercategories()
@@ -66,7 +66,7 @@ Public Class Inscriptions
 
         Dim j As Integer = 0
         Dim i As Integer
-        For j = 1 To 230
+        For j = 1 To NM_INSCRITS
             For i = 0 To x - 1
                 ' Like treats each group entry as a pattern, matched without regard to case.
                 If inscrits(3, j) Like groupeClasses(numClasse, i) Then
@@ -81,7 +81,7 @@ Public Class Inscriptions
         Dim n As Integer = 0
         listCategories(0, 0) = tricatego(0)
         listCategories(0, 1) = 1
-        For j = 1 To 230
+        For j = 1 To NM_INSCRITS
 
             If tricatego(j) <> tricatego(j - 1) Then
                 n = n + 1
@@ -95,14 +95,14 @@ Public Class Inscriptions
 
     End Sub
 
-    Public listtoutescategories(230, 2) As String
+    Public listtoutescategories(NM_INSCRITS, 2) As String
 
     Public Sub recensertoutescategories()
         Array.Clear(tricatego, 0, tricatego.Length)
 
         Dim i As Integer
 
-        For i = 1 To 230
+        For i = 1 To NM_INSCRITS
             tricatego(i) = inscrits(4, i)
         Next
 
@@ -113,7 +113,7 @@ Public Class Inscriptions
         Dim m As Integer
         listtoutescategories(0, 0) = tricatego(0)
         listtoutescategories(0, 1) = 1
-        For i = 1 To 230
+        For i = 1 To NM_INSCRITS
 
             If tricatego(i) <> tricatego(i - 1) Then
                 m = m + 1
@@ -126,15 +126,15 @@ Public Class Inscriptions
     End Sub
 
     Public Sub comptecategoriestous()
-        Dim tricatego_old(230) As String
+        Dim tricatego_old(NM_INSCRITS) As String
         Array.Clear(tricatego_old, 0, tricatego_old.Length)
         ' Names are in the first dimension and counts in the second because ReDim Preserve can
         ' only resize the last dimension.
-        Dim aux(2, 230) As String
+        Dim aux(2, NM_INSCRITS) As String
         Dim j, n2 As Integer
         n2 = 0
 
-        For j = 0 To 230
+        For j = 0 To NM_INSCRITS
             tricatego_old(j) = inscrits(4, j)
         Next
 
@@ -144,7 +144,7 @@ Public Class Inscriptions
         Dim m As Integer = 0
         aux(0, 0) = tricatego_old(0)
         aux(1, 0) = 1
-        For j = 1 To 230
+        For j = 1 To NM_INSCRITS
 
             If tricatego_old(j) <> tricatego_old(j - 1) Then
                 m = m + 1
@@ -153,7 +153,7 @@ Public Class Inscriptions
             aux(1, m) = CInt(aux(1, m)) + 1
 
         Next
-        For j = 0 To 230
+        For j = 0 To NM_INSCRITS
             If aux(0, j) <> "" Then
                 n2 = n2 + 1
             End If
@@ -162,32 +162,32 @@ Public Class Inscriptions
     End Sub
 
     Public Sub compteclubstous()
-        Dim tricatego_old(230) As String
-        Dim aux(2, 230) As String
+        Dim triclubs(NM_INSCRITS) As String
+        Dim aux(2, NM_INSCRITS) As String
         Dim j, n2 As Integer
         n2 = 0
 
-        For j = 0 To 230
-            tricatego_old(j) = inscrits(6, j)
+        For j = 0 To NM_INSCRITS
+            triclubs(j) = inscrits(6, j)
         Next
 
-        Array.Sort(tricatego_old)
-        Array.Reverse(tricatego_old)
+        Array.Sort(triclubs)
+        Array.Reverse(triclubs)
 
         Dim m As Integer = 0
 
-        aux(0, 0) = tricatego_old(0)
+        aux(0, 0) = triclubs(0)
         aux(1, 0) = 1
-        For j = 1 To 230
+        For j = 1 To NM_INSCRITS
 
-            If tricatego_old(j) <> tricatego_old(j - 1) Then
+            If triclubs(j) <> triclubs(j - 1) Then
                 m = m + 1
-                aux(0, m) = tricatego_old(j)
+                aux(0, m) = triclubs(j)
             End If
             aux(1, m) = CInt(aux(1, m)) + 1
 
         Next
-        For j = 0 To 230
+        For j = 0 To NM_INSCRITS
             If aux(0, j) <> "" Then
                 n2 = n2 + 1
             End If

@@ -17,7 +17,7 @@ Module declarations
     ''' VB bounds are inclusive: 11 fields by 231 entrants, indexes 0 to 230. The code uses field 3
     ''' as the class and field 5 as the sail number.
     ''' </summary>
-    Public inscrits(10, 230) As String ' SimpleVoile, DoubleVoile, Samedi, Dimanche, Classe, Club, Categorie, no.licence, no.licence samedi
+    Public inscrits(10, NM_INSCRITS) As String ' SimpleVoile, DoubleVoile, Samedi, Dimanche, Classe, Club, Categorie, no.licence, no.licence samedi
     '                                          0            1              2        3        4       5        6                7                   8
     Public Const millesime As Integer = 2010
     Public Const WPversion As String = "Windpointage - Marc Durand - "

@@ -9,7 +9,7 @@ Public Class identitecompet
     ''' Empties the loaded competition and what the import filled, at their declared sizes.
     ''' </summary>
     Public Sub razcompetition()
-        ReDim inscrits(10, 230)
+        ReDim inscrits(10, NM_INSCRITS)
         ReDim listeManches(NM_PASSAGES, NM_MANCHES_COURSE, 10)
         ReDim groupeClasses(10, 10)
         lacompet = New competition

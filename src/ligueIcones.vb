@@ -6,13 +6,13 @@ Module LigueIcones
     Dim IconeWcl As String = "wclico.ico"
     Public Sub InstalleIconeProgramme()
         Try
-            Dim lien2Curent As String = My.Computer.FileSystem.SpecialDirectories.Desktop & _
+            Dim lienBureau As String = My.Computer.FileSystem.SpecialDirectories.Desktop & _
                                                  "\WindClasseLigue.appref-ms"
             ' True overwrites an existing shortcut, and any failure just leaves no desktop
             ' shortcut.
             My.Computer.FileSystem.CopyFile( _
                                         My.Computer.FileSystem.SpecialDirectories.Programs & "\Ixnotec Valmelor\WindClasseLigue.appref-ms", _
-                                        lien2Curent, True)
+                                        lienBureau, True)
         Catch
         End Try
     End Sub
@@ -35,7 +35,7 @@ Module LigueIcones
 Public Sub AffecteIconeDossier(chemin As String)
         ' desktop.ini from an earlier run is hidden and system, and StreamWriter cannot open such
         ' a file for writing, so its attributes are cleared first.
-        If My.Computer.FileSystem.FileExists(chemin & "desktop.ini").ToString Then
+        If My.Computer.FileSystem.FileExists(chemin & "desktop.ini") Then
             SetAttr(chemin & "desktop.ini", 0)
         End If
         Dim TW As New System.IO.StreamWriter(chemin & "desktop.ini")

@@ -10,7 +10,7 @@ Public Class pointage
 
         numManche = nombreManches
         ' Checked first: numManche indexes the race dimension of compteTours and listeManches.
-        If numManche = 20 Then
+        If numManche = NM_MANCHES_COURSE Then
             beepbeep()
 
 
@@ -26,7 +26,7 @@ Public Class pointage
     Public Sub MesureListemanche()
         'cette routine met dans la variable "numerosuivant", le numero du prochain fichier
         'en fonction des fichiers existants
-        For i As Integer = 0 To 3200
+        For i As Integer = 0 To NM_PASSAGES
             If listeManches(i, numManche, numClasse) = Nothing Then
                 ' One past the first empty slot: with entries 0 to 4 filled, NumeroSuivant is 6.
                 NumeroSuivant = i + 1
@@ -49,10 +49,7 @@ Public Class pointage
 
         posbat = Array.IndexOf(classeManche, refchar)
         If posbat = -1 Then
-            Dim idx0 As Integer = 0
-
-            idx0 = Array.IndexOf(classeManche, 0)
-            classeManche(idx0) = refchar
+            classeManche(Array.IndexOf(classeManche, 0)) = refchar
 
             Exit Sub
         Else
@@ -60,14 +57,14 @@ Public Class pointage
             nbrtours = compteTours(refchar, numManche)
 
             If posbat > -1 Then
-                For nouvpos = 0 To 230
+                For nouvpos = 0 To NM_INSCRITS
                     If compteTours(classeManche(nouvpos), numManche) < nbrtours Then
 
                         Exit For
                     End If
                 Next
                 ' No one has fewer laps, so the place is kept.
-                If nouvpos > 230 Then
+                If nouvpos > NM_INSCRITS Then
                     nouvpos = posbat
                 End If
             Else
@@ -95,7 +92,7 @@ Public Class pointage
 
         Array.Clear(classeManche, 0, classeManche.Length)
 
-        For i As Integer = 0 To 230
+        For i As Integer = 0 To NM_INSCRITS
 
             compteTours(i, numManche) = 0
         Next
@@ -110,8 +107,7 @@ Public Class pointage
         ' responsive meanwhile.
         For i As Integer = 0 To fin - 1
 
-            Dim azz As Integer = CInt(listeManches(i, numManche, numClasse))
-            classementpermanent(azz)
+            classementpermanent(CInt(listeManches(i, numManche, numClasse)))
 
             Application.DoEvents()
         Next
@@ -129,14 +125,14 @@ Public Class pointage
 
         Array.Clear(classeManche, 0, classeManche.Length)
 
-        For bbb As Integer = 0 To 230
+        For j As Integer = 0 To NM_INSCRITS
 
-            compteTours(bbb, numManche) = 0
+            compteTours(j, numManche) = 0
         Next
 
-        For aaa As Integer = 0 To i - 1
+        For k As Integer = 0 To i - 1
 
-            Verifclasseaclasser(aaa)
+            Verifclasseaclasser(k)
         Next
     End Sub
 #End Region

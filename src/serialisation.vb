@@ -24,7 +24,7 @@ Module serialisation
     'connaître le nombre de manches utilisées
     maxmanches = 0
     For gcClass = 0 To maxclasses
-      For gcmanche = 0 To 20
+      For gcmanche = 0 To NM_MANCHES_COURSE
         If (listeManches(0, gcmanche, gcClass) Is Nothing) Then
           If (maxmanches >= gcmanche) Then
             Exit For
@@ -39,7 +39,7 @@ Module serialisation
     maxpassages = 0
     For gcClass = 0 To maxclasses
       For gcmanche = 0 To maxmanches
-        For gcpassage = 0 To 3200
+        For gcpassage = 0 To NM_PASSAGES
           If (listeManches(gcpassage, gcmanche, gcClass) Is Nothing) Then
             If (maxpassages >= gcpassage) Then
               Exit For
