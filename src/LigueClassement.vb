@@ -4,7 +4,7 @@ Module LigueClassement
 #Region "Declaration"
 
     Private NBPilotesWCL As Integer
-    Public RefsChars(230) As String
+    Public RefsChars(NM_INSCRITS) As String
 
 #End Region
 
@@ -63,18 +63,18 @@ Module LigueClassement
     End Sub
 
     ''' <summary>
-    ''' Sum of the pilot's best placings after discards, plus the bonus in column 7 of
+    ''' Sum of the pilot's best placings after discards, plus the penalties in column 7 of
     ''' ligueInscrits.
     ''' </summary>
     Public Function TotalDuChar(ByVal refchar As Integer, ByVal NBCoursesWCL As Integer, ByVal NBPilotWCL As Integer, ByVal NBManchesWCL As Integer) As Integer
-        Dim i As Integer = 0
+        Dim total As Integer = 0
         Dim k, l As Integer
         Dim m As Integer = 0
         Dim NbDescartesWCL As Integer
         Dim aux() As Integer
         Dim n As Integer = 0
-        Dim aux2 As Integer
-        Dim Waltos As Integer
+        Dim penalites As Integer
+        Dim NbManchesRetenues As Integer
 
         ' Column 2 of ligueLieuxCourses must add up to NBManchesWCL across competitions, or aux
         ' overflows or keeps zeros.
@@ -96,15 +96,15 @@ Module LigueClassement
 
 
         If ligueInscrits(7, refchar) IsNot "" Then
-            aux2 = ligueInscrits(7, refchar)
+            penalites = ligueInscrits(7, refchar)
         Else
-            aux2 = 0
+            penalites = 0
         End If
 
         Array.Sort(aux)
         Application.DoEvents()
 
-        i = 0
+        total = 0
 
         ' With 16 races, rule 0 discards 2, rule 1 discards 16\4 = 4, and other rules discard 18\6
         ' = 3. Under 8 races rule 0 matches rule 1, e.g. 7 races discard 1.
@@ -119,17 +119,17 @@ Module LigueClassement
         Else
             NbDescartesWCL = (NBManchesWCL + 2) \ 6
         End If
-        Waltos = NBManchesWCL - NbDescartesWCL
+        NbManchesRetenues = NBManchesWCL - NbDescartesWCL
 
-        ' After the ascending sort, the first Waltos entries are the best placings. For example,
+        ' After the ascending sort, the first NbManchesRetenues entries are the best placings. For example,
         ' 10 races with 2 discards sum the 8 lowest.
-        For k = 0 To Waltos - 1
-            i = i + aux(k)
+        For k = 0 To NbManchesRetenues - 1
+            total = total + aux(k)
             Application.DoEvents()
         Next
 
 
-        Return i + aux2
+        Return total + penalites
 
     End Function
 

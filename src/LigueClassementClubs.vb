@@ -6,7 +6,7 @@ Public Class LigueClassementClubs
     ''' Each club row holds its name in column 0, its points total as text in column 1, and three
     ''' pilot slots in columns 2 to 4; an empty slot becomes "absent".
     ''' </summary>
-    Private ListeDesClubs(230, 4) As String
+    Private ListeDesClubs(NM_INSCRITS, 4) As String
 
     Private NBCoursesWCL, NBPilotesWCL, NBManchesWCL, NBClubsWCL As Integer
 
@@ -33,13 +33,13 @@ Public Class LigueClassementClubs
         'cette procedure a pour but de faire le classement general du championnat
         '
 
-        Dim TempoClubs(230) As String
-        Dim Depart As Integer
-        Dim ListeTriClubs(230) As String
+        Dim TempoClubs(NM_INSCRITS) As String
+        Dim NbClubsTrouves As Integer
+        Dim ListeTriClubs(NM_INSCRITS) As String
         Dim y As Integer
 
         ' Club names are read from row 6 of ligueInscrits for slots 0 to 230.
-        For x = 0 To 230
+        For x = 0 To NM_INSCRITS
             TempoClubs(x) = declarations.ligueInscrits(6, x)
 
         Next x
@@ -54,7 +54,7 @@ Public Class LigueClassementClubs
         y = 0
 
 
-        For x = 1 To 230
+        For x = 1 To NM_INSCRITS
             ' A name is kept when it differs from the one after it, so each run of duplicates
             ' yields one entry; under Option Compare Text, names differing only in case count as
             ' equal.
@@ -66,14 +66,14 @@ Public Class LigueClassementClubs
 
         Next x
 
-        Depart = 0
+        NbClubsTrouves = 0
 
-        For x = 0 To 229
+        For x = 0 To NM_INSCRITS - 1
 
             ' Nothing and "" both compare equal to "" in VB, so neither is counted as a club.
             If ListeTriClubs(x) <> "" Then
 
-                Depart = Depart + 1
+                NbClubsTrouves = NbClubsTrouves + 1
 
             End If
 
@@ -81,9 +81,9 @@ Public Class LigueClassementClubs
 
         ' ReDim without Preserve leaves every cell Nothing, which CInt reads as 0 when points are
         ' first added.
-        ReDim ListeDesClubs(Depart - 1, 4)
+        ReDim ListeDesClubs(NbClubsTrouves - 1, 4)
 
-        For x = 0 To Depart - 1
+        For x = 0 To NbClubsTrouves - 1
             ListeDesClubs(x, 0) = ListeTriClubs(x)
 
         Next x
@@ -93,13 +93,11 @@ Public Class LigueClassementClubs
 
     Private Sub TotaliserPoints()
 
-        Dim Total As Integer
-        Dim Realised As Integer
+        Dim NbPilotesClub As Integer
         Dim x As Integer
         Dim y As Integer
-        Dim PointsMax As Integer
+        Dim NbDescartes As Integer
         Dim Nbplace As Integer
-        Dim PointsAdmis As Integer
         Dim ligne As String
 
 
@@ -110,17 +108,17 @@ Public Class LigueClassementClubs
 
         '**************eliminer les inscrits appartenant deja au meme club
 
-        Total = 0
+        NbPilotesClub = 0
 
-        ' ListeDesClubs only has Depart rows, so NombreClubsWCL must not exceed the number of
+        ' ListeDesClubs only has NbClubsTrouves rows, so NombreClubsWCL must not exceed the number of
         ' clubs built by ListerLesClubs.
         For y = 0 To NBClubsWCL - 1
 
-            Total = 0
+            NbPilotesClub = 0
             For x = 0 To NBPilotesWCL - 1
 
                 ' Only three pilots are scored per club.
-                If Total >= 3 Then
+                If NbPilotesClub >= 3 Then
                     Exit For
                 End If
 
@@ -129,9 +127,9 @@ Public Class LigueClassementClubs
 
                     ListeDesClubs(y, 1) = CInt(ListeDesClubs(y, 1)) + TotalDuChar(declarations.ligueInscrits(0, CInt(RefsChars(x))), NBCoursesWCL, NBPilotesWCL, NBManchesWCL)
                     ' Pilot references fill slots 2 to 4 in the order they are picked.
-                    ListeDesClubs(y, Total + 2) = RefsChars(x)
+                    ListeDesClubs(y, NbPilotesClub + 2) = RefsChars(x)
 
-                    Total = Total + 1
+                    NbPilotesClub = NbPilotesClub + 1
 
                 End If
 
@@ -143,20 +141,20 @@ Public Class LigueClassementClubs
         ' the penalty included in the total.
         If declarations.optRegleChar = 0 Then
             If NBManchesWCL < 8 Then
-                PointsMax = NBManchesWCL \ 4
+                NbDescartes = NBManchesWCL \ 4
             Else
-                PointsMax = 2
+                NbDescartes = 2
             End If
         ElseIf declarations.optRegleChar = 1 Then
-            PointsMax = NBManchesWCL \ 4
+            NbDescartes = NBManchesWCL \ 4
         Else
 
-            PointsMax = (NBManchesWCL + 2) \ 6
+            NbDescartes = (NBManchesWCL + 2) \ 6
         End If
 
-        ' Example: 10 races under rule 0 gives PointsMax 2 and Nbplace 8; 7 races gives 7 \ 4 = 1
+        ' Example: 10 races under rule 0 gives NbDescartes 2 and Nbplace 8; 7 races gives 7 \ 4 = 1
         ' and Nbplace 6.
-        Nbplace = NBManchesWCL - PointsMax
+        Nbplace = NBManchesWCL - NbDescartes
         'si le nombre total de concurents inscrits est inferieur à 3
         'rajouter le nombre de manches réalisées par concurents manquants
         For y = 0 To NBClubsWCL - 1
@@ -219,7 +217,7 @@ Public Class LigueClassementClubs
         Dim x As Integer
         Dim y As Integer
         Dim NBplace As Integer
-        Dim NbptsMax As Integer
+        Dim NbDescartes As Integer
         Dim RowDataClubs, RowData1, RowData2 As Object()
 
         ' Counts are read again because this Sub is Public and can be called on its own, but
@@ -265,17 +263,17 @@ Public Class LigueClassementClubs
 
             If declarations.optRegleChar = 0 Then
                 If NBManchesWCL < 8 Then
-                    NbptsMax = NBManchesWCL \ 4
+                    NbDescartes = NBManchesWCL \ 4
                 Else
-                    NbptsMax = 2
+                    NbDescartes = 2
                 End If
             ElseIf declarations.optRegleChar = 1 Then
-                NbptsMax = NBManchesWCL \ 4
+                NbDescartes = NBManchesWCL \ 4
             Else
-                NbptsMax = (NBManchesWCL + 2) \ 6
+                NbDescartes = (NBManchesWCL + 2) \ 6
             End If
 
-            NBplace = NBManchesWCL - NbptsMax
+            NBplace = NBManchesWCL - NbDescartes
 
             For y = 0 To 2
 

@@ -16,7 +16,7 @@ Module LigueClassementHTM
 
         Dim SourceHTML As StreamWriter
         Dim x, y As Integer
-        Dim MaxRow, MaxCol As Integer
+        Dim MaxCol As Integer
 
         Try
             ' False overwrites any existing file; Encoding.Default writes accented labels in the
@@ -44,7 +44,6 @@ Module LigueClassementHTM
 
             ' With 10 races MaxCol is 18: cells 6 to 16 are written in order, then 18, then 17.
             MaxCol = 8 + declarations.NombreManchesWCL()
-            MaxRow = LiguePrincipal.DataGridView1.Columns.Count
 
 
             ' Grid column 0 is not exported, and neither is the final row.

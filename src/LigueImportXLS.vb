@@ -1,7 +1,7 @@
 Option Compare Text
 Option Infer Off
 Module LigueImportXLS
-    Private ListeImport(40, 230) As String
+    Private ListeImport(40, NM_INSCRITS) As String
     Public NbManchesimportXLS As Integer
 
     Public Sub CollerImportLigueXLS()
@@ -35,7 +35,7 @@ Module LigueImportXLS
         ClasserWCL("Ligue")
     End Sub
     Private Sub RemplirTableauImportXls(ByVal NombreColonnes As Integer)
-        Dim k, i, j, JoursONommeCourses, NbCourses As Integer
+        Dim k, i, j, NbManchesPrecedentes, NbCourses As Integer
         ' Race columns start at index 5 and the last three hold points, responsible and voters.
         ' For a last index of 19, this gives columns 5 to 16, which is 12 races.
         NbManchesimportXLS = NombreColonnes - 7
@@ -74,15 +74,15 @@ Module LigueImportXLS
             declarations.ligueInscrits(6, i) = ListeImport(NombreColonnes, i)     'NombreDeVotants
             declarations.ligueInscrits(7, i) = ListeImport(NombreColonnes - 2, i) 'points import XLS
         Next i
-        JoursONommeCourses = 0
+        NbManchesPrecedentes = 0
         For k = 0 To declarations.NombreCompetitionsWCL - 1
             ' This offset is the sum of the race counts of earlier competitions. For 5, 5 and 2
             ' races, the competitions start at columns 5, 10 and 15.
-            If k > 0 Then JoursONommeCourses = JoursONommeCourses _
+            If k > 0 Then NbManchesPrecedentes = NbManchesPrecedentes _
                                                             + CInt(declarations.ligueLieuxCourses(k - 1, 2))
             For i = 0 To ListeImport.GetUpperBound(1) - 1
                 For j = 0 To CInt(declarations.ligueLieuxCourses(k, 2)) - 1
-                    declarations.ligueManches(i, k, j) = ListeImport(j + 5 + JoursONommeCourses, i)
+                    declarations.ligueManches(i, k, j) = ListeImport(j + 5 + NbManchesPrecedentes, i)
                 Next j
             Next i
         Next k

@@ -118,8 +118,7 @@ Public Class LigueInscriptions
 
                 MsgBox("on regroupe")
 
-                Dim k As Integer = e.RowIndex
-                Regrouper2Lignes(LigneFleche, k)
+                Regrouper2Lignes(LigneFleche, e.RowIndex)
 
 
                 ' Cleared before the redisplay so a later left click does not merge again.
@@ -141,8 +140,8 @@ Public Class LigueInscriptions
 
         ' Fleche and Cible are grid row indices. The array index is read from column 0 because the
         ' grid is filled in reverse order.
-        Dim indexCourseCible As Integer = CInt(DataGridView1(0, Cible).Value)
-        Dim indexCourseFleche As Integer = CInt(DataGridView1(0, Fleche).Value)
+        Dim indexInscritCible As Integer = CInt(DataGridView1(0, Cible).Value)
+        Dim indexInscritFleche As Integer = CInt(DataGridView1(0, Fleche).Value)
 
         ' on transfert dans la ligne cible les manches de la ligne fleche remplaçant les manches non courues par la cible
         ' rech des manches non courues
@@ -150,8 +149,8 @@ Public Class LigueInscriptions
             For k = 0 To nbMaxManchesCourse
                 ' Only races the target has not sailed (Nothing) take the source result. Results
                 ' the target already has are kept.
-                If ligueManches(indexCourseCible, i, k) Is Nothing Then
-                    ligueManches(indexCourseCible, i, k) = ligueManches(indexCourseFleche, i, k)
+                If ligueManches(indexInscritCible, i, k) Is Nothing Then
+                    ligueManches(indexInscritCible, i, k) = ligueManches(indexInscritFleche, i, k)
                 End If
             Next k
         Next i
@@ -162,14 +161,14 @@ Public Class LigueInscriptions
             For k = 0 To nbMaxManchesCourse
                 ' Reads j + 1 up to 230, so the first dimension of ligueManches must reach index
                 ' 230.
-                For j = indexCourseFleche To 229
+                For j = indexInscritFleche To NM_INSCRITS - 1
                     ligueManches(j, i, k) = ligueManches(j + 1, i, k)
                 Next j
             Next k
         Next i
 
 
-        For j = indexCourseFleche To 229
+        For j = indexInscritFleche To NM_INSCRITS - 1
 
             ' Shifts all 10 fields, including field 9, which the grid does not show.
             For k = 0 To 9

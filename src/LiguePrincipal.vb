@@ -106,9 +106,9 @@ Public Class LiguePrincipal
 
         Dim i, j, y, x As Integer
         Dim rowdata() As Object
-        Dim NombreManche As Integer
+        Dim LigneDuPilote As Integer
         Dim TableDeScores() As Integer
-        Dim Meilleurs() As Integer
+        Dim Pires() As Integer
 
         'affichage  des libellés manches
         For i = 6 To nbMaxEpreuves + 5
@@ -145,30 +145,30 @@ Public Class LiguePrincipal
                 Next indiceManche
                 Application.DoEvents()
             Next indiceCourse
-            NombreManche = Array.IndexOf(RefsChars, CStr(j))
+            LigneDuPilote = Array.IndexOf(RefsChars, CStr(j))
             For i = 0 To nbMaxEpreuves - 1
-                Me.DataGridView1(i + 6, NombreManche).Value = TableDeScores(i)
+                Me.DataGridView1(i + 6, LigneDuPilote).Value = TableDeScores(i)
             Next i
-            DataGridView1(6 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(7, j)
-            DataGridView1(7 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(6, j)
-            DataGridView1(8 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(4, j)
-            ToutesLesManches(NombreManche) = TableDeScores
+            DataGridView1(6 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(7, j)
+            DataGridView1(7 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(6, j)
+            DataGridView1(8 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(4, j)
+            ToutesLesManches(LigneDuPilote) = TableDeScores
         Next j
         DataGridView1.Show()
 
         Dim k As Integer
 
-        ReDim Meilleurs(nbMaxEpreuves - 1)
+        ReDim Pires(nbMaxEpreuves - 1)
         Dim NotesOtees(NbreSkippers, nbMaxEpreuves - 1, 2) As Integer  '  = nouveau tableau qui sera rempli avec 'vraies notes', soit notes - ces meilleurs résultats
         For j = 0 To NbreSkippers - 1
             Dim NotesOtees_temp(nbMaxEpreuves - 1) As Integer
-            Meilleurs = ToutesLesManches(j) ' Meilleurs = tableau des N resultats du pilote
-            NotesOtees_temp = Meilleurs.Clone ' NotesOtees_temp = copie du tableau des resultats du pilote
+            Pires = ToutesLesManches(j) ' Pires = tableau des N resultats du pilote
+            NotesOtees_temp = Pires.Clone ' NotesOtees_temp = copie du tableau des resultats du pilote
             For i = 0 To nbMaxEpreuves - 1
                 NotesOtees(j, i, 0) = NotesOtees_temp(i)        ' enregistre les notes dans première de dimensions 
             Next i
-            Array.Sort(Meilleurs)                          ' trie du petit au grand
-            Array.Reverse(Meilleurs)                          ' trie du grand au petit
+            Array.Sort(Pires)                          ' trie du petit au grand
+            Array.Reverse(Pires)                          ' trie du grand au petit
             Dim nombreRésultatsÀOter As Integer
             If optRegleChar = 0 Then
                 If nbMaxEpreuves < 8 Then           ' variante pour moins de 8 manches : on rejette le 1/4, 2 sinon
@@ -183,7 +183,7 @@ Public Class LiguePrincipal
             End If
             For k = nombreRésultatsÀOter - 1 To 0 Step -1
                 For i = nbMaxEpreuves - 1 To 0 Step -1
-                    If NotesOtees(j, i, 0) = Meilleurs(k) AndAlso NotesOtees(j, i, 1) <> 1 Then
+                    If NotesOtees(j, i, 0) = Pires(k) AndAlso NotesOtees(j, i, 1) <> 1 Then
                         NotesOtees(j, i, 1) = 1
                         Exit For
                     End If
@@ -206,7 +206,7 @@ Public Class LiguePrincipal
         identitecompet.razcompetition()
 
 
-        identitecompet.OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\").ToString ' racine  sous-répertoire
+        identitecompet.OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\" ' racine  sous-répertoire
         Dim resDialogWpf As System.Int32 = identitecompet.OpenFileDialog1.ShowDialog
         If resDialogWpf = System.Windows.Forms.DialogResult.Cancel Then
             Exit Sub
@@ -214,14 +214,14 @@ Public Class LiguePrincipal
         Dim fileName As String
         fileName = identitecompet.OpenFileDialog1.FileName
 
-        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString = False Then
-            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\".ToString)
+        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\") = False Then
+            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\")
         End If
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString() Then
-            My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf") Then
+            My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         End If
         My.Computer.FileSystem.CopyFile(fileName, My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
-        Dim fichlus As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        Dim fichlus As New System.IO.StreamReader(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         Dim k, N As Integer
         While fichlus.Peek() <> -1
             Dim line As String
@@ -229,14 +229,14 @@ Public Class LiguePrincipal
             N = N + 1
         End While
         fichlus.Close()
-        Dim fichlu As New System.IO.StreamReader((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        Dim fichlu As New System.IO.StreamReader(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         Dim MesDatas(N) As String
 
         For k = 0 To N - 1                     'boucle pour lire ligne par ligne et enregistrer en mémoire
             MesDatas(k) = fichlu.ReadLine()
         Next
         fichlu.Close()
-        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
 
         For k = 0 To (N - 1) 'detect remplacement nom de fichier
             If MesDatas(k).Contains("microsoft.com/clr/nsassem/WindowsApplication1/Windpointage") Then
@@ -246,14 +246,14 @@ Public Class LiguePrincipal
         Next
         Application.DoEvents()
 
-        Dim fichsave As New System.IO.StreamWriter((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        Dim fichsave As New System.IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         For k = 0 To (N - 1)
             fichsave.WriteLine(MesDatas(k))        ' nouveau fichier avec résultats après export DTGV
         Next
         fichsave.Close()
-        identitecompet.chargerFichier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        identitecompet.chargerFichier(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
         MesDatas = Nothing
-        My.Computer.FileSystem.DeleteFile((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf").ToString())
+        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\Tempo.wpf")
     End Sub
 
     Private Sub QuitterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuitterToolStripMenuItem.Click
@@ -267,7 +267,7 @@ Public Class LiguePrincipal
         RadioButton1.Checked = True
         Try
             AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
-            AffecteIconeDossier((My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString)            ' affecte icone dossier
+            AffecteIconeDossier(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\")            ' affecte icone dossier
             AssocieSufixeWCL(".wcl", "Fichier classement de Ligue WindClasseLigue", Application.ExecutablePath)          '  Associe icone aux fichiers wcl
         Catch
 
@@ -292,7 +292,7 @@ Public Class LiguePrincipal
             Exit Sub
         End If
         Dim nomNewFichier As String = NomFichierSeul
-        resultats.SaveFileDialog2.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
+        resultats.SaveFileDialog2.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\"  ' repertoire par défaut
         resultats.SaveFileDialog2.FileName = nomNewFichier
         Dim resultatDialog As System.Int32 = resultats.SaveFileDialog2.ShowDialog       ' proposer save dialogue box sous titre classe et date
         If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
@@ -313,7 +313,7 @@ Public Class LiguePrincipal
             Exit Sub
         End If
         Dim nomNewFichier As String = NomFichierSeul
-        resultats.SaveFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' repertoire par défaut
+        resultats.SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\"  ' repertoire par défaut
         resultats.SaveFileDialog1.FileName = nomNewFichier
         Dim resultatDialog As System.Int32 = resultats.SaveFileDialog1.ShowDialog       ' proposer save dialogue box sous titre classe et date
         If resultatDialog = Windows.Forms.DialogResult.Cancel Then           ' si le fichier existe déja, reprendre dialog
@@ -382,7 +382,7 @@ Public Class LiguePrincipal
         If My.Application.CommandLineArgs.ToString <> "" Then
             Dim path As String = ""
             For count As Integer = 0 To My.Application.CommandLineArgs.Count - 1
-                path = path & My.Application.CommandLineArgs(count).ToString & " "
+                path = path & My.Application.CommandLineArgs(count) & " "
             Next
             path = path.TrimEnd(" "c)
             If path <> "" Then
@@ -485,25 +485,25 @@ Public Class LiguePrincipal
     End Sub
     Private Sub Regrouper2Lignes(ByVal Fleche As Integer, ByVal Cible As Integer)
 
-        Dim i, j, Cible2, Fleche2 As Integer
-        Cible2 = DataGridView1(0, Cible).Value
-        Fleche2 = DataGridView1(0, Fleche).Value
+        Dim i, j, CibleRef, FlecheRef As Integer
+        CibleRef = DataGridView1(0, Cible).Value
+        FlecheRef = DataGridView1(0, Fleche).Value
 
         For i = 0 To nbMaxCourses
             For j = 0 To nbMaxManchesCourse
-                If ligueManches(Cible2, i, j) Is Nothing Then ligueManches(Cible2, i, j) = ligueManches(Fleche2, i, j)
+                If ligueManches(CibleRef, i, j) Is Nothing Then ligueManches(CibleRef, i, j) = ligueManches(FlecheRef, i, j)
                 ' on remplit les manches vides de la cible par celles de la fleche
             Next j
         Next i
 
         For i = 0 To nbMaxCourses
             For j = 0 To nbMaxManchesCourse
-                For k As Integer = Fleche2 To 229
+                For k As Integer = FlecheRef To NM_INSCRITS - 1
                     ligueManches(k, i, j) = ligueManches(k + 1, i, j) 'on decale tous les pilotes à gauche à partir de la fleche.
                 Next k
             Next j
         Next i
-        For k As Integer = Fleche2 To 229           ' suite de code precedente pour tableau inscrits, mais pour une ligne
+        For k As Integer = FlecheRef To NM_INSCRITS - 1           ' suite de code precedente pour tableau inscrits, mais pour une ligne
             For n As Integer = 0 To 9
                 ligueInscrits(n, k) = ligueInscrits(n, k + 1)
             Next n
@@ -626,8 +626,8 @@ Public Class LiguePrincipal
 
     Private Sub ChargerFichier(ByVal FileName As String)
         ReDim listeClassementLigue(150, 20)
-        ReDim ligueInscrits(10, 230)
-        ReDim ligueManches(230, nbMaxCourses, nbMaxManchesCourse)
+        ReDim ligueInscrits(10, NM_INSCRITS)
+        ReDim ligueManches(NM_INSCRITS, nbMaxCourses, nbMaxManchesCourse)
         ReDim ligueLieuxCourses(nbMaxCourses, 3)
         chargerWCL(FileName)
         ' A file that could not be read leaves the league empty.
@@ -640,7 +640,7 @@ Public Class LiguePrincipal
     End Sub
 
     Private Sub OuvrirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OuvrirToolStripMenuItem.Click
-        OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString
+        OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\"
         OpenFileDialog1.FileName = Nothing
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
@@ -651,7 +651,7 @@ Public Class LiguePrincipal
     End Sub
 
     Private Sub EnregistrerSousToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnregistrerSousToolStripMenuItem.Click
-        SaveFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString
+        SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If

@@ -7,11 +7,11 @@ Module LigueSerialiser
     Public Sub SauverWCL(ByVal nomfichier As String)
         Try
             Dim mon_stream As Stream
-            Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
+            Dim mon_Format_Soap As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             mon_stream = File.Create(nomfichier)
-            mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Soap = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
             Using mon_stream
-                mon_Format_Binaire.Serialize(mon_stream, declarations.ensembleWCL)
+                mon_Format_Soap.Serialize(mon_stream, declarations.ensembleWCL)
                 mon_stream.Close()
             End Using
         Catch ex As Exception
@@ -23,13 +23,13 @@ Module LigueSerialiser
     Public Sub chargerWCL(ByVal nomfichier As String)
 
         Try
-            Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
+            Dim mon_Format_Soap As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             Dim mon_stream As Stream
-            mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
-            mon_Format_Binaire.Binder = New TypesDesFichiers
+            mon_Format_Soap = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Soap.Binder = New TypesDesFichiers
             mon_stream = File.OpenRead(nomfichier)
             Using mon_stream
-                ensembleWCL = mon_Format_Binaire.Deserialize(mon_stream)
+                ensembleWCL = mon_Format_Soap.Deserialize(mon_stream)
                 mon_stream.Close()
             End Using
             Application.DoEvents()
@@ -44,11 +44,11 @@ Module LigueSerialiser
 
         Try
             Dim mon_stream As Stream
-            Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
+            Dim mon_Format_Soap As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             mon_stream = File.Create(nomfichier)
-            mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Soap = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
             Using mon_stream
-                mon_Format_Binaire.Serialize(mon_stream, declarations.EnsembleWCN)
+                mon_Format_Soap.Serialize(mon_stream, declarations.EnsembleWCN)
                 mon_stream.Close()
             End Using
 
@@ -61,13 +61,13 @@ Module LigueSerialiser
     Public Sub chargerWCN(ByVal nomfichier As String)
 
         Try
-            Dim mon_Format_Binaire As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
+            Dim mon_Format_Soap As System.Runtime.Serialization.Formatters.Soap.SoapFormatter
             Dim mon_stream As Stream
-            mon_Format_Binaire = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
-            mon_Format_Binaire.Binder = New TypesDesFichiers
+            mon_Format_Soap = New System.Runtime.Serialization.Formatters.Soap.SoapFormatter()
+            mon_Format_Soap.Binder = New TypesDesFichiers
             mon_stream = File.OpenRead(nomfichier)
             Using mon_stream
-                EnsembleWCN = mon_Format_Binaire.Deserialize(mon_stream)
+                EnsembleWCN = mon_Format_Soap.Deserialize(mon_stream)
                 mon_stream.Close()
             End Using
             Application.DoEvents()
@@ -89,22 +89,22 @@ Module LigueSerialiser
         Application.DoEvents()
         ligueManchesImport = ensembleWCL(2)          ' doit passer par tableau intermediare pour pouvoir etre serialisé
 
-        Dim Longueur1, Longueur2, Longueur3 As Integer
+        Dim Borne1, Borne2, Borne3 As Integer
 
-        Longueur1 = ligueManchesImport.GetUpperBound(0)
-        Longueur2 = ligueManchesImport.GetUpperBound(1)
-        Longueur3 = ligueManchesImport.GetUpperBound(2)
+        Borne1 = ligueManchesImport.GetUpperBound(0)
+        Borne2 = ligueManchesImport.GetUpperBound(1)
+        Borne3 = ligueManchesImport.GetUpperBound(2)
         ' A file saved with higher limits than the present ones: the target is sized to hold it.
-        ReDim ligueManches(Math.Max(ligueManches.GetUpperBound(0), Longueur1), Math.Max(ligueManches.GetUpperBound(1), Longueur2), Math.Max(ligueManches.GetUpperBound(2), Longueur3))
+        ReDim ligueManches(Math.Max(ligueManches.GetUpperBound(0), Borne1), Math.Max(ligueManches.GetUpperBound(1), Borne2), Math.Max(ligueManches.GetUpperBound(2), Borne3))
 
-        For i As Integer = 0 To Longueur1 - 1
-            For j As Integer = 0 To Longueur2 - 1
-                For k As Integer = 0 To Longueur3 - 1
+        For i As Integer = 0 To Borne1 - 1
+            For j As Integer = 0 To Borne2 - 1
+                For k As Integer = 0 To Borne3 - 1
                     ligueManches(i, j, k) = ligueManchesImport(i, j, k)      'transfert du tableau multitableau importé vers le tableau multitableau manchesimport dont la taille a été choisie pour acceuillir les plus grands fichiers serialisés
                 Next k
             Next j
         Next i
-        ReDim Preserve ligueInscrits(10, 230)
+        ReDim Preserve ligueInscrits(10, NM_INSCRITS)
     End Sub
 
     ''' <summary>
@@ -122,7 +122,7 @@ Module LigueSerialiser
                 Next k
             Next j
         Next i
-        ReDim Preserve nationalInscrits(10, 230)
+        ReDim Preserve nationalInscrits(10, NM_INSCRITS)
     End Sub
 
 End Module

@@ -190,7 +190,7 @@ Public Class resultats
         ' The loop stops at the first empty slot, so i ends as the number of categories, or 231 if
         ' no slot is empty. "toutes catégories" is added only when there are at least two, and it
         ' is then index 0.
-        For i = 0 To 230
+        For i = 0 To NM_INSCRITS
             If listCategories(i, 0) = Nothing Then
                 Exit For
             End If
@@ -475,13 +475,13 @@ Public Class resultats
             Dim rslt As String = Nothing
             ' Chr(9) is the tab character, so columns are tab-separated and rows end with a line
             ' feed.
-            Dim separateurPointVirgule As Integer = 9
+            Dim separateurTabulation As Integer = 9
             Dim o As New DataObject
             o = Clipboard.GetDataObject
             ' The header follows the grid's 27 columns, so hidden race columns are copied too.
             For y = 0 To DataGridView1.ColumnCount - 2
                 rslt = rslt + DataGridView1.Columns(y).Name +
-                                    Chr(separateurPointVirgule)
+                                    Chr(separateurTabulation)
             Next
             rslt = rslt + DataGridView1.Columns(DataGridView1.ColumnCount - 1).Name + vbLf
 
@@ -494,7 +494,7 @@ Public Class resultats
 
                 For y = 0 To DataGridView1.ColumnCount - 2
 
-                    rslt = rslt + Colonne(y) + Chr(separateurPointVirgule)
+                    rslt = rslt + Colonne(y) + Chr(separateurTabulation)
                     Application.DoEvents()
                 Next
 
@@ -529,7 +529,7 @@ Public Class resultats
     ''' </summary>
     Private Sub AjouterCetteCourseAuClassementDeLigueToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AjouterCetteCourseAuClassementDeLigueToolStripMenuItem.Click
         '31 octobre 2015
-        Dim choix, ctr As Integer
+        Dim champ, ctr As Integer
         Inscriptions.Close()
 
         If NombreCompetitionsWCL() = nbMaxCourses Then
@@ -573,11 +573,11 @@ Public Class resultats
             If position = NombreInscritsWCL() Then
                 Application.DoEvents()
                 ligueInscrits(0, position) = position
-                For choix = 1 To 7
+                For champ = 1 To 7
                     ' Fields that are Nothing here are skipped and keep whatever the slot already
                     ' held.
-                    If inscrits(choix, refCharWP) Is Nothing = False Then
-                        ligueInscrits(choix, position) = inscrits(choix, refCharWP).Trim(" ")
+                    If inscrits(champ, refCharWP) Is Nothing = False Then
+                        ligueInscrits(champ, position) = inscrits(champ, refCharWP).Trim(" ")
                     End If
                 Next
             Else
@@ -606,9 +606,9 @@ Public Class resultats
     ''' copy columns 4, 5 and 6 into slots 0, 1 and 2.
     ''' </summary>
     Private Sub VersLigueManches(ByVal RefCharWCL As Integer, numcourse As Integer, RefCharDTGV As Integer)
-        Dim choix As Integer
-        For choix = 4 To 3 + nombreManches
-            ligueManches(RefCharWCL, numcourse, choix - 4) = DataGridView1(choix, RefCharDTGV).Value
+        Dim colonne As Integer
+        For colonne = 4 To 3 + nombreManches
+            ligueManches(RefCharWCL, numcourse, colonne - 4) = DataGridView1(colonne, RefCharDTGV).Value
             Application.DoEvents()
         Next
     End Sub
