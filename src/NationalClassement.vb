@@ -1,7 +1,7 @@
 Option Compare Text
 
 Module NationalClassement
-    Public RefsCharsNational(230) As String 'char dans le classement par Tps de course
+    Public RefsCharsNational(NM_INSCRITS) As String 'char dans le classement par Tps de course
     Private NBPilotesWCN As Integer
 
     Public Sub ClasserWCN()
@@ -50,10 +50,9 @@ Module NationalClassement
         Dim n, p As Integer
         Dim j As Integer = 0
         Dim k As Integer
-        Dim NbMchesConservees As Integer
-        Dim veille As Integer
-        Dim quotient As Integer
-        Dim total As Integer = 0
+        Dim NbDescartesWCN As Integer
+        Dim penalites As Integer
+        Dim pointsLigue As Integer
         Dim i As Integer = 0
         Dim mchescharCourse(NBManchesWCN - 1) As Integer
 
@@ -71,19 +70,19 @@ Module NationalClassement
         Next n
 
         If nationalInscrits(7, refchar) IsNot "" Then
-            veille = nationalInscrits(7, refchar)
+            penalites = nationalInscrits(7, refchar)
         Else
-            veille = 0
+            penalites = 0
         End If
 
         If compterLigue = True Then
             If nationalInscrits(8, refchar) IsNot "" Then
-                quotient = nationalInscrits(8, refchar)
+                pointsLigue = nationalInscrits(8, refchar)
             Else
-                quotient = 0
+                pointsLigue = 0
             End If
         Else
-            quotient = 0
+            pointsLigue = 0
         End If
 
         Array.Sort(Of Integer)(mchescharCourse)     ' tri pour début 
@@ -92,25 +91,24 @@ Module NationalClassement
         j = 0
         If optRegleChar = 0 Then
             If NBManchesWCN < 8 Then
-                NbMchesConservees = NBManchesWCN \ 4
+                NbDescartesWCN = NBManchesWCN \ 4
             Else
-                NbMchesConservees = 2
+                NbDescartesWCN = 2
             End If
         Else
             If optRegleChar = 1 Then
-                NbMchesConservees = NBManchesWCN \ 4
+                NbDescartesWCN = NBManchesWCN \ 4
             Else
-                NbMchesConservees = (NBManchesWCN + 2) \ 6
+                NbDescartesWCN = (NBManchesWCN + 2) \ 6
             End If
         End If
 
-        k = NBManchesWCN - NbMchesConservees
+        k = NBManchesWCN - NbDescartesWCN
         For n = 0 To (k - 1)
             j = j + mchescharCourse(n)
             Application.DoEvents()
         Next n
-        total = j + veille + quotient
-        Return total
+        Return j + penalites + pointsLigue
     End Function
 
     Private Function BeneficeMeilleureManche(ref1 As String, ref2 As String) As Integer

@@ -32,8 +32,8 @@ Public Class NationalClassementClubs
     Private Sub ListerLesClubs()    ' ajouter anneeVoiles
 
         Dim NombreDeClubs As Integer
-        Dim TempoString(230), TempoString2(230) As String
-        For i As Integer = 0 To 230
+        Dim TempoString(NM_INSCRITS), TempoString2(NM_INSCRITS) As String
+        For i As Integer = 0 To NM_INSCRITS
             TempoString(i) = nationalInscrits(6, i)    'club
         Next
         ' Sorting and then reversing puts equal club names next to each other and pushes empty
@@ -44,7 +44,7 @@ Public Class NationalClassementClubs
         Dim Index As Integer = 0
         ' Keeps the first name of each run of equal names. Position 230 is never copied, so this
         ' relies on the empty slots sorting to the tail.
-        For i As Integer = 1 To 230
+        For i As Integer = 1 To NM_INSCRITS
             If TempoString(i) = TempoString(i - 1) Then
             Else
                 TempoString2(Index) = TempoString(i - 1)  ' on relit la premiere occurence du club
@@ -53,7 +53,7 @@ Public Class NationalClassementClubs
         Next
 
         'nombre de clubs
-        For i As Integer = 0 To 229
+        For i As Integer = 0 To NM_INSCRITS - 1
             ' In a VB string comparison Nothing equals "", so unused slots are not counted.
             If TempoString2(i) = "" Then
             Else
@@ -131,7 +131,7 @@ Public Class NationalClassementClubs
         Dim Temposaver As String
         ' Bubble sort, lowest total first. All five columns are swapped so a club keeps its
         ' drivers. The strict > leaves tied clubs in their previous order.
-        For Classe As Integer = 0 To NBClubsWCN - 1
+        For Passe As Integer = 0 To NBClubsWCN - 1
             For Compare As Integer = 0 To NBClubsWCN - 2
                 If CInt(ListeDesClubs(Compare, 1)) > CInt(ListeDesClubs(Compare + 1, 1)) Then
                     Temposaver = ListeDesClubs(Compare, 0)
@@ -226,9 +226,9 @@ Public Class NationalClassementClubs
         ' Club headers sit at rows 0, 5, 10 and so on. A club with the same total as the one above
         ' takes its place, e.g. rows 0 and 5 at 120 points both show 1. Since each row compares
         ' with the already updated row, longer ties all share the first place.
-        For Club As Integer = 5 To NationalPrincipal.DataGridView1.RowCount - 1 Step 5
-            If CInt(NationalPrincipal.DataGridView1(2, Club).Value) = CInt(NationalPrincipal.DataGridView1(2, Club - 5).Value) Then
-                NationalPrincipal.DataGridView1(0, Club).Value = NationalPrincipal.DataGridView1(0, Club - 5).Value
+        For Ligne As Integer = 5 To NationalPrincipal.DataGridView1.RowCount - 1 Step 5
+            If CInt(NationalPrincipal.DataGridView1(2, Ligne).Value) = CInt(NationalPrincipal.DataGridView1(2, Ligne - 5).Value) Then
+                NationalPrincipal.DataGridView1(0, Ligne).Value = NationalPrincipal.DataGridView1(0, Ligne - 5).Value
             End If
         Next
 

@@ -45,10 +45,9 @@ Module NationalClassementHTM
             TempoHTML += "<TD> " & " Catégorie" & " </font></td>"
             TempoHTML += "<TD><b> " & "Club" & " </b></font></td></tr>"
 
-            ' With 8 races lasol is 17. The loop copies cells 6 to 14, cell 15 is written in
+            ' With 8 races derniereColonne is 17. The loop copies cells 6 to 14, cell 15 is written in
             ' green, then cell 17 comes before cell 16.
-            Dim lasol As Integer = 9 + NombreManchesWCN()
-            Dim Colones As Integer = NationalPrincipal.DataGridView1.Columns.Count
+            Dim derniereColonne As Integer = 9 + NombreManchesWCN()
             ' Stops one row before the end, so the grid's last row is never exported.
             For Ligne As Integer = 0 To NationalPrincipal.DataGridView1.RowCount - 2
                 TempoHTML += "<tr>"
@@ -59,7 +58,7 @@ Module NationalClassementHTM
                 Next
 
                 TempoHTML += "<TD><b>" & NationalPrincipal.DataGridView1(5, Ligne).Value & "</b></font></td>"
-                For Colone As Integer = 6 To lasol - 3
+                For Colone As Integer = 6 To derniereColonne - 3
                     ' Cells highlighted in aqua in the grid are carried into the page as blue
                     ' text.
                     If NationalPrincipal.DataGridView1(Colone, Ligne).Style.BackColor = Color.Aqua Then
@@ -69,9 +68,9 @@ Module NationalClassementHTM
                     End If
                 Next
 
-                TempoHTML += "<TD><b><font color=#006400>" & NationalPrincipal.DataGridView1(lasol - 2, Ligne).Value & "</b></font></td>"
-                TempoHTML += "<TD>" & NationalPrincipal.DataGridView1(lasol, Ligne).Value & "</font></td>"
-                TempoHTML += "<TD>" & NationalPrincipal.DataGridView1(lasol - 1, Ligne).Value & "</font></td>"
+                TempoHTML += "<TD><b><font color=#006400>" & NationalPrincipal.DataGridView1(derniereColonne - 2, Ligne).Value & "</b></font></td>"
+                TempoHTML += "<TD>" & NationalPrincipal.DataGridView1(derniereColonne, Ligne).Value & "</font></td>"
+                TempoHTML += "<TD>" & NationalPrincipal.DataGridView1(derniereColonne - 1, Ligne).Value & "</font></td>"
 
             Next Ligne
             '---------------------------------------------------------------

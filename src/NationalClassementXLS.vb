@@ -12,8 +12,8 @@ Module NationalClassementXLS
     ''' </summary>
     Public Sub ExporterWCNXLS(ByVal NomXLS As String)
         Dim letableurexl As New XLSDocument
-        Dim fichier1 As Worksheet = letableurexl.WorkBook.Worksheets.Add("Résultats CNP")
-        XLSNational(fichier1)
+        Dim feuille As Worksheet = letableurexl.WorkBook.Worksheets.Add("Résultats CNP")
+        XLSNational(feuille)
         If IO.File.Exists(NomXLS) Then
             Try
                 IO.File.Delete(NomXLS)
@@ -157,16 +157,16 @@ Module NationalClassementXLS
     ''' </summary>
     Private Function LargeurMaxString(ByVal col As Integer) As Integer
         Dim ValeurCellule As String
-        Dim Indice As Integer = 0
+        Dim LongueurMax As Integer = 0
         For i As Integer = 0 To NationalPrincipal.DataGridView1.RowCount - 2
             ValeurCellule = NationalPrincipal.DataGridView1.Item(col, i).Value
             If Not ValeurCellule Is Nothing Then
-                If ValeurCellule.Length > Indice Then
-                    Indice = ValeurCellule.Length
+                If ValeurCellule.Length > LongueurMax Then
+                    LongueurMax = ValeurCellule.Length
                 End If
             End If
         Next
-        Return Indice
+        Return LongueurMax
     End Function
     Private Sub SignatureXLS(ByVal feuille As Worksheet, ByVal ligne As Integer, ByVal colonne As Integer)
         With feuille.Cell(ligne, colonne)
@@ -187,7 +187,7 @@ Module NationalClassementXLS
         With feuille
             For i As Integer = 0 To NombreCompetitionsWCN() - 1
                 If Not nationalLieuxCourses(i, 0) Is Nothing Then
-                    .Cell(i Mod 6, colonne + 6 * (i \ 6)).Value = CStr(nationalLieuxCourses(i, 0)) & "  " & CDate(nationalLieuxCourses(i, 1)).ToString("d/MM/yy") & "  " & CStr(nationalLieuxCourses(i, 2)) & " manches"
+                    .Cell(i Mod 6, colonne + 6 * (i \ 6)).Value = nationalLieuxCourses(i, 0) & "  " & CDate(nationalLieuxCourses(i, 1)).ToString("d/MM/yy") & "  " & nationalLieuxCourses(i, 2) & " manches"
                 End If
             Next
         End With
@@ -199,8 +199,8 @@ Module NationalClassementXLS
     ''' </summary>
     Public Sub ExporterWCNXLSEquipe(ByVal NomXLS As String)
         Dim letableurexl As New XLSDocument
-        Dim fichier1 As Worksheet = letableurexl.WorkBook.Worksheets.Add("Résultats National")
-        XLSNationalEquipe(fichier1)
+        Dim feuille As Worksheet = letableurexl.WorkBook.Worksheets.Add("Résultats National")
+        XLSNationalEquipe(feuille)
         If IO.File.Exists(NomXLS) Then
             Try
                 IO.File.Delete(NomXLS)

@@ -107,18 +107,18 @@ Public Class NationalDialogimportVilles
         '------------------------------------------remplissage du datagridview--------------------------------------------------
 
         Dim x As Integer
-        Dim num(2) As Object
+        Dim valeursLigne(2) As Object
 
         ' Adds one row per competition counted by NombreCompetitionsWCN, reading the values from
         ' nationalLieuxCourses.
         Remplissage = True
         For x = 0 To NombreCompetitionsWCN() - 1
 
-            num(0) = nationalLieuxCourses(x, 0)
-            num(1) = CDate(nationalLieuxCourses(x, 1)).ToString("d/MM/yy")
-            num(2) = nationalLieuxCourses(x, 2)
+            valeursLigne(0) = nationalLieuxCourses(x, 0)
+            valeursLigne(1) = CDate(nationalLieuxCourses(x, 1)).ToString("d/MM/yy")
+            valeursLigne(2) = nationalLieuxCourses(x, 2)
 
-            DataGridView1.Rows.Add(num)
+            DataGridView1.Rows.Add(valeursLigne)
         Next
         Remplissage = False
 

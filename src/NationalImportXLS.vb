@@ -14,7 +14,7 @@ Module NationalImportXLS
         Dim TexteÀImporter() As String
         Dim LigneAImporter() As String
         Dim MesDonnées As New DataObject()
-        Dim x, y, z As Integer
+        Dim x, y, ColonnesTableau As Integer
         Dim i As Integer = 0
         ' Mono gives Nothing for an empty clipboard, where Windows gives an empty data object.
         MesDonnées = If(Clipboard.GetDataObject, MesDonnées)
@@ -32,22 +32,22 @@ Module NationalImportXLS
             For y = 0 To UBound(LigneAImporter)
                 ' Ends up as the highest cell index of the last row read, not a count: 14 cells
                 ' give 13.
-                z = UBound(LigneAImporter)
+                ColonnesTableau = UBound(LigneAImporter)
                 LigneAImporter(y) = LigneAImporter(y).Replace(Chr(30), "")
-                Dim sCarsASupprimer As String = LigneAImporter(y)
+                Dim TexteCellule As String = LigneAImporter(y)
                 Dim CarsASupprimer As Char() = {vbCr}
-                sCarsASupprimer = sCarsASupprimer.Trim(CarsASupprimer)
+                TexteCellule = TexteCellule.Trim(CarsASupprimer)
 
                 CarsASupprimer = {Chr(160)}
-                sCarsASupprimer = sCarsASupprimer.Trim(CarsASupprimer)
-                ListeImport(y, i) = sCarsASupprimer
+                TexteCellule = TexteCellule.Trim(CarsASupprimer)
+                ListeImport(y, i) = TexteCellule
             Next y
             i += 1
         Next x
         Clipboard.Clear()
         ' Column layout passed on: cells 0 to 4 fixed, races from cell 5, and the last four cells
         ' are entrant details.
-        RemplirTableauWCNImportXls(z)
+        RemplirTableauWCNImportXls(ColonnesTableau)
         NationalClassement.ClasserWCN()
     End Sub
 #End Region
@@ -89,15 +89,15 @@ Module NationalImportXLS
 
         'importation des données de 'inscription
 
-        For nbInscrits = 0 To ListeImport.GetUpperBound(1) - 1
-            nationalInscrits(0, nbInscrits) = nbInscrits
-            nationalInscrits(1, nbInscrits) = ListeImport(3, nbInscrits)
-            nationalInscrits(2, nbInscrits) = ListeImport(2, nbInscrits)
-            nationalInscrits(5, nbInscrits) = ListeImport(1, nbInscrits)
-            nationalInscrits(4, nbInscrits) = ListeImport(NombreColonnes - 1, nbInscrits)
-            nationalInscrits(6, nbInscrits) = ListeImport(NombreColonnes, nbInscrits)
-            nationalInscrits(7, nbInscrits) = ListeImport(NombreColonnes - 3, nbInscrits)
-            nationalInscrits(8, nbInscrits) = ListeImport(NombreColonnes - 2, nbInscrits)
+        For InscritEnCours = 0 To ListeImport.GetUpperBound(1) - 1
+            nationalInscrits(0, InscritEnCours) = InscritEnCours
+            nationalInscrits(1, InscritEnCours) = ListeImport(3, InscritEnCours)
+            nationalInscrits(2, InscritEnCours) = ListeImport(2, InscritEnCours)
+            nationalInscrits(5, InscritEnCours) = ListeImport(1, InscritEnCours)
+            nationalInscrits(4, InscritEnCours) = ListeImport(NombreColonnes - 1, InscritEnCours)
+            nationalInscrits(6, InscritEnCours) = ListeImport(NombreColonnes, InscritEnCours)
+            nationalInscrits(7, InscritEnCours) = ListeImport(NombreColonnes - 3, InscritEnCours)
+            nationalInscrits(8, InscritEnCours) = ListeImport(NombreColonnes - 2, InscritEnCours)
         Next
 
         'importation des données de classe et catégorie 

@@ -115,34 +115,34 @@ Public Class NationalInscriptions
     ''' entrant up one slot.
     ''' </summary>
     Private Sub Regrouper2Lignes(ByVal Fleche As Integer, ByVal Cible As Integer)
-        Dim NbCourse, NbManche As Integer
-        Dim s, Nmanche, Ncoureursup, NCoureurFleche As Integer
+        Dim iCourse, iManche As Integer
+        Dim s, Champ, NCoureurCible, NCoureurFleche As Integer
 
-        Ncoureursup = CInt(DataGridView1(0, Cible).Value)
+        NCoureurCible = CInt(DataGridView1(0, Cible).Value)
         NCoureurFleche = CInt(DataGridView1(0, Fleche).Value)
 
-        For NbCourse = 0 To nbMaxCourses
-            For NbManche = 0 To nbMaxManchesCourse
+        For iCourse = 0 To nbMaxCourses
+            For iManche = 0 To nbMaxManchesCourse
                 ' Results already held by the target are kept; only empty slots take the source
                 ' value.
-                If nationalManches(Ncoureursup, NbCourse, NbManche) Is Nothing Then
-                    nationalManches(Ncoureursup, NbCourse, NbManche) = nationalManches(NCoureurFleche, NbCourse, NbManche)
+                If nationalManches(NCoureurCible, iCourse, iManche) Is Nothing Then
+                    nationalManches(NCoureurCible, iCourse, iManche) = nationalManches(NCoureurFleche, iCourse, iManche)
                 End If
             Next
         Next
 
-        For NbCourse = 0 To nbMaxCourses
-            For NbManche = 0 To nbMaxManchesCourse
+        For iCourse = 0 To nbMaxCourses
+            For iManche = 0 To nbMaxManchesCourse
                 ' Reads slot s + 1 up to 230, so the arrays need at least 231 entrant slots.
-                For s = NCoureurFleche To 229
-                    nationalManches(s, NbCourse, NbManche) = nationalManches(s + 1, NbCourse, NbManche)
+                For s = NCoureurFleche To NM_INSCRITS - 1
+                    nationalManches(s, iCourse, iManche) = nationalManches(s + 1, iCourse, iManche)
                 Next
             Next
         Next
 
-        For s = NCoureurFleche To 229
-            For Nmanche = 0 To 9
-                nationalInscrits(Nmanche, s) = nationalInscrits(Nmanche, s + 1)
+        For s = NCoureurFleche To NM_INSCRITS - 1
+            For Champ = 0 To 9
+                nationalInscrits(Champ, s) = nationalInscrits(Champ, s + 1)
             Next
         Next
 

@@ -108,9 +108,9 @@ Partial Public Class NationalResultatsWCL
 
         Dim i, j, y, x As Integer
         Dim rowdata() As Object
-        Dim NombreManche As Integer
+        Dim LigneDuPilote As Integer
         Dim TableDeScores() As Integer
-        Dim Meilleurs() As Integer
+        Dim Pires() As Integer
 
         'affichage  des libellés manches
         For i = 6 To nbMaxEpreuves + 5
@@ -147,30 +147,30 @@ Partial Public Class NationalResultatsWCL
                 Next indiceManche
                 Application.DoEvents()
             Next indiceCourse
-            NombreManche = Array.IndexOf(RefsChars, CStr(j))
+            LigneDuPilote = Array.IndexOf(RefsChars, CStr(j))
             For i = 0 To nbMaxEpreuves - 1
-                Me.DataGridView1(i + 6, NombreManche).Value = TableDeScores(i)
+                Me.DataGridView1(i + 6, LigneDuPilote).Value = TableDeScores(i)
             Next i
-            DataGridView1(6 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(7, j)
-            DataGridView1(7 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(6, j)
-            DataGridView1(8 + NombreManchesWCL(), NombreManche).Value = ligueInscrits(4, j)
-            ToutesLesManches(NombreManche) = TableDeScores
+            DataGridView1(6 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(7, j)
+            DataGridView1(7 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(6, j)
+            DataGridView1(8 + NombreManchesWCL(), LigneDuPilote).Value = ligueInscrits(4, j)
+            ToutesLesManches(LigneDuPilote) = TableDeScores
         Next j
         DataGridView1.Show()
 
         Dim k As Integer
 
-        ReDim Meilleurs(nbMaxEpreuves - 1)
+        ReDim Pires(nbMaxEpreuves - 1)
         Dim NotesOtees(NbreSkippers, nbMaxEpreuves - 1, 2) As Integer  '  = nouveau tableau qui sera rempli avec 'vraies notes', soit notes - ces meilleurs résultats
         For j = 0 To NbreSkippers - 1
             Dim NotesOtees_temp(nbMaxEpreuves - 1) As Integer
-            Meilleurs = ToutesLesManches(j) ' Meilleurs = tableau des N resultats du pilote
-            NotesOtees_temp = Meilleurs.Clone ' NotesOtees_temp = copie du tableau des resultats du pilote
+            Pires = ToutesLesManches(j) ' Pires = tableau des N resultats du pilote
+            NotesOtees_temp = Pires.Clone ' NotesOtees_temp = copie du tableau des resultats du pilote
             For i = 0 To nbMaxEpreuves - 1
                 NotesOtees(j, i, 0) = NotesOtees_temp(i)        ' enregistre les notes dans première de dimensions 
             Next i
-            Array.Sort(Meilleurs)                          ' trie du petit au grand
-            Array.Reverse(Meilleurs)                          ' trie du grand au petit
+            Array.Sort(Pires)                          ' trie du petit au grand
+            Array.Reverse(Pires)                          ' trie du grand au petit
             Dim nombreRésultatsÀOter As Integer
             If optRegleChar = 0 Then
                 If nbMaxEpreuves < 8 Then           ' variante pour moins de 8 manches : on rejette le 1/4, 2 sinon
@@ -185,7 +185,7 @@ Partial Public Class NationalResultatsWCL
             End If
             For k = nombreRésultatsÀOter - 1 To 0 Step -1
                 For i = nbMaxEpreuves - 1 To 0 Step -1
-                    If NotesOtees(j, i, 0) = Meilleurs(k) AndAlso NotesOtees(j, i, 1) <> 1 Then
+                    If NotesOtees(j, i, 0) = Pires(k) AndAlso NotesOtees(j, i, 1) <> 1 Then
                         NotesOtees(j, i, 1) = 1
                         Exit For
                     End If
@@ -208,22 +208,20 @@ Partial Public Class NationalResultatsWCL
     
     Sub OuvrirWCLpourCNP()
 
-        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString = False Then
-            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\".ToString)
+        If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\") = False Then
+            My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\")
         End If
 
-        OpenFileDialog1.InitialDirectory = (My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\").ToString  ' racine  sous-répertoire
+        OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\WP-data\Classement Ligue\"  ' racine  sous-répertoire
         OpenFileDialog1.FileName = Nothing
-        Dim resDialog As System.Windows.Forms.DialogResult
-        resDialog = OpenFileDialog1.ShowDialog
-        If resDialog = Windows.Forms.DialogResult.Cancel Then
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
         ReDim listeClassementLigue(150, 20)     ' Redim pour effacer résultats éventuels de la course précédemment affichée
-        ReDim ligueInscrits(10, 230)
-        ReDim ligueManches(230, nbMaxCourses, nbMaxManchesCourse)
+        ReDim ligueInscrits(10, NM_INSCRITS)
+        ReDim ligueManches(NM_INSCRITS, nbMaxCourses, nbMaxManchesCourse)
         ReDim ligueLieuxCourses(nbMaxCourses, 3)
-        ReDim RefsChars(230)
+        ReDim RefsChars(NM_INSCRITS)
         ChargerFichier(OpenFileDialog1.FileName)
 
     End Sub
@@ -324,25 +322,25 @@ Partial Public Class NationalResultatsWCL
     End Sub
     Private Sub Regrouper2Lignes(ByVal Fleche As Integer, ByVal Cible As Integer)
 
-        Dim i, j, Cible2, Fleche2 As Integer
-        Cible2 = DataGridView1(0, Cible).Value
-        Fleche2 = DataGridView1(0, Fleche).Value
+        Dim i, j, CibleRef, FlecheRef As Integer
+        CibleRef = DataGridView1(0, Cible).Value
+        FlecheRef = DataGridView1(0, Fleche).Value
 
         For i = 0 To nbMaxCourses
             For j = 0 To nbMaxManchesCourse
-                If ligueManches(Cible2, i, j) Is Nothing Then ligueManches(Cible2, i, j) = ligueManches(Fleche2, i, j)
+                If ligueManches(CibleRef, i, j) Is Nothing Then ligueManches(CibleRef, i, j) = ligueManches(FlecheRef, i, j)
                 ' on remplit les manches vides de la cible par celles de la fleche
             Next j
         Next i
 
         For i = 0 To nbMaxCourses
             For j = 0 To nbMaxManchesCourse
-                For k As Integer = Fleche2 To 229
+                For k As Integer = FlecheRef To NM_INSCRITS - 1
                     ligueManches(k, i, j) = ligueManches(k + 1, i, j) 'on decale tous les pilotes à gauche à partir de la fleche.
                 Next k
             Next j
         Next i
-        For k As Integer = Fleche2 To 229           ' suite de code precedente pour tableau inscrits, mais pour une ligne
+        For k As Integer = FlecheRef To NM_INSCRITS - 1           ' suite de code precedente pour tableau inscrits, mais pour une ligne
             For n As Integer = 0 To 9
                 ligueInscrits(n, k) = ligueInscrits(n, k + 1)
             Next n
