@@ -8,7 +8,7 @@ Public Class LigueInscriptions
     Dim LigneARegrouper As Integer
     Dim LigneFleche As Integer
 
-    Private Sub LigueInscrits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub LigueInscriptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DtgvLigueInscrits()
         Me.Text = titreClassementDeLigue
 

@@ -13,7 +13,7 @@ Public Class NationalDialogImport
         Me.Close()
     End Sub
 
-    Private Sub Dialog1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub NationalDialogImport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The column order described here is the one XLSNational writes. Keep the two in step when
         ' either changes.
         RichTextBox1.Text = " - Effectuer cet import vers un fichier WCN vide." & vbCr & vbCr _

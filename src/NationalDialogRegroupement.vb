@@ -15,7 +15,7 @@ Public Class NationalDialogRegroupement
         Me.Close()
     End Sub
 
-    Private Sub LigueDialogRegroupement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub NationalDialogRegroupement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 End Class

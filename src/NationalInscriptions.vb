@@ -5,8 +5,8 @@ Public Class NationalInscriptions
     Dim EtatDuRegroupement As Boolean = False
     Dim LigneARegrouper As Integer
     Dim LigneFleche As Integer
-    Private Sub LigueInscrits_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        DtgvLigueInscrits()
+    Private Sub NationalInscriptions_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        DtgvNationalInscrits()
         Me.Text = titreClassementDeLigue
     End Sub
 
@@ -14,7 +14,7 @@ Public Class NationalInscriptions
     ''' Rebuilds the grid from nationalInscrits; the hidden column 0 holds each entrant's array index,
     ''' which merging relies on.
     ''' </summary>
-    Public Sub DtgvLigueInscrits()
+    Public Sub DtgvNationalInscrits()
         compterlesnoms()
 
         DataGridView1.Rows.Clear()
@@ -104,7 +104,7 @@ Public Class NationalInscriptions
                 Regrouper2Lignes(LigneFleche, Cible)
                 EtatDuRegroupement = False
                 ' The arrays have shifted, so the grid must be rebuilt before any further click.
-                DtgvLigueInscrits()
+                DtgvNationalInscrits()
                 Exit Sub
             End If
         End If
@@ -182,21 +182,21 @@ Public Class NationalInscriptions
         ' ranking are redone afterwards.
         DialogChercherRemplacer.RemplirListe(6, "WCN")
         DialogChercherRemplacer.ShowDialog()
-        DtgvLigueInscrits()
+        DtgvNationalInscrits()
         ClasserWCN()
     End Sub
 
     Private Sub CatégoriesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CatégoriesToolStripMenuItem.Click
         DialogChercherRemplacer.RemplirListe(4, "WCN")
         DialogChercherRemplacer.ShowDialog()
-        DtgvLigueInscrits()
+        DtgvNationalInscrits()
         ClasserWCN()
     End Sub
 
     Private Sub ClassesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClassesToolStripMenuItem.Click
         DialogChercherRemplacer.RemplirListe(3, "WCN")
         DialogChercherRemplacer.ShowDialog()
-        DtgvLigueInscrits()
+        DtgvNationalInscrits()
         ClasserWCN()
     End Sub
 

@@ -4,7 +4,7 @@ Public Class pointage
     Public NumeroSuivant As Integer
     Private ListeInscrits As Boolean = False
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub pointage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         compterlesmanches()
 
